@@ -1,0 +1,67 @@
+Partial Class MDI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ArrangeIconsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WindowsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CascadeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileVerticalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileHorizontalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents title As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DownTitleV As System.Windows.Forms.StatusStrip
+    Friend WithEvents HuaDanMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents sovb As System.Windows.Forms.TextBox
+    Friend WithEvents copyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TongJiMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents showHuaMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 查看最后出货ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 查看最后入货ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 创建快捷到桌面ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 安全退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 新建出货单ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 新建入货单ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 财务账单ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitB As System.Windows.Forms.Button
+    Friend WithEvents ResSoftB As System.Windows.Forms.Button
+    Friend WithEvents PageActStr As System.Windows.Forms.TextBox
+    Friend WithEvents 数据库ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 导入数据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 升级数据库ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 计算器ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 货单平铺显示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 帮助说明ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 说明书ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 修复异常ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 立即升级ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 恢复到升级前ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 官方网站ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents soButt As System.Windows.Forms.Button
+    Friend WithEvents frmAllShow As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents showhua As System.Windows.Forms.Button
+    Friend WithEvents addhua1 As System.Windows.Forms.Button
+    Friend WithEvents addhua0 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents caiwu As System.Windows.Forms.Button
+    Friend WithEvents DMonth As System.Windows.Forms.Button
+    Friend WithEvents HDList As System.Windows.Forms.Button
+    Friend WithEvents HDListImg As System.Windows.Forms.Button
+    Friend WithEvents SPAdmin As System.Windows.Forms.Button
+    Friend WithEvents DanWei0 As System.Windows.Forms.Button
+    Friend WithEvents DanWei1 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents SetupB As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+
+End Class
