@@ -5,6 +5,9 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Module EditIniFile
 
+    ' The input strings go as LPStr: a plain ByVal String of a Declare is copied back after the call, which mono does
+    ' from the first Len(s) UTF-8 bytes, garbling or failing on non-ASCII text and failing on Nothing.
+
     ''' <summary>
     ''' 获取Ini文件内容
     ''' </summary>
@@ -15,8 +18,8 @@ Module EditIniFile
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Declare Function GetPrivateProfileInt Lib "kernel32" Alias _
-    "GetPrivateProfileIntA" (ByVal lpAppName As String, ByVal lpKeyName _
-    As String, ByVal nDefault As Integer, ByVal lpFileName As String) _
+    "GetPrivateProfileIntA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpAppName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName _
+    As String, ByVal nDefault As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As String) _
     As Integer
 
     ''' <summary>
@@ -31,9 +34,9 @@ Module EditIniFile
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Declare Function GetPrivateProfileString Lib "kernel32" Alias _
-    "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal _
-    lpKeyName As String, ByVal lpDefault As String, ByVal _
-    lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName _
+    "GetPrivateProfileStringA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpAppName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal _
+    lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpDefault As String, ByVal _
+    lpReturnedString As String, ByVal nSize As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName _
     As String) As Integer
 
     ''' <summary>
@@ -46,8 +49,8 @@ Module EditIniFile
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Declare Function WritePrivateProfileString Lib "kernel32" Alias _
-    "WritePrivateProfileStringA" (ByVal lpAppName As String, ByVal _
-    lpKeyName As String, ByVal lpString As String, ByVal lpFileName As _
+    "WritePrivateProfileStringA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpAppName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal _
+    lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As _
     String) As Integer
 
     ''' <summary>

@@ -9,6 +9,8 @@ Public Class Form1
     Dim ActEdit As Boolean
     Dim HuaType As Integer
     Dim EditID As Integer
+    Dim rs As Object = CreateObject("ADODB.Recordset")
+    Dim ToPrint As Integer
     Private Sub start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles start.Click
         ShowStartSub()
     End Sub
@@ -298,7 +300,6 @@ Public Class Form1
         ' row.
         If Not rs.EOF Then
             For Each XMuR In XMuAllS
-                XianMu = "XianMu"
                 If Len(XMuR) > 0 Then
                     Dim ItemName As String = EditIniFile.ReadIni(seINIFile, "XianMuShow", XianMu & "Name" & XMuR, "")
                     Dim chuanC As String = EditIniFile.ReadIni(seINIFile, "XianMuShow", XianMu & "Width" & XMuR, 14) * pxShu2
@@ -320,7 +321,6 @@ Public Class Form1
                 addLabel(Table, "XuHaoV" & i, i, NeiRongFontS, CInt(NeiRongFSize), 15)
                 addLabel(Table, "ShangPinName" & i, rs("ShangPinName").value, NeiRongFontS, CInt(NeiRongFSize), ShangPinWidth)
                 For Each XMuR In XMuAllS
-                    XianMu = "XianMu"
                     If Len(XMuR) > 0 Then
                         Dim chuanC As String = EditIniFile.ReadIni(seINIFile, "XianMuShow", XianMu & "Width" & XMuR, 15) * pxShu2
                         jj += 1

@@ -50,4 +50,12 @@ Module JiaMiSub
         End If
 
     End Function
+    ''' <summary>
+    ''' MD5 of the text (UTF-8) as lower-case hex: bits "32" gives all 32 digits, "16" the middle 16.
+    ''' </summary>
+    Public Function gMD5(ByVal TextV As String, ByVal BitsV As String) As String
+        Dim HashV() As Byte = System.Security.Cryptography.MD5.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(TextV & ""))
+        gMD5 = BitConverter.ToString(HashV).Replace("-", "").ToLower()
+        If BitsV = "16" Then gMD5 = Mid(gMD5, 9, 16)
+    End Function
 End Module

@@ -184,7 +184,7 @@ Public Class Login
                     End If
                 ElseIf www2local = True Then
 
-                    DownTitle = ZuSN.SoftStart()(UserQX) & "  |  当前登录 " & unabcd & "  |  软件位置 " & AppPath & "  |  " & BckMsg
+                    DownTitle = ZuSN.SoftStart(UserQX) & "  |  当前登录 " & unabcd & "  |  软件位置 " & AppPath & "  |  " & BckMsg
 
                 Else
 

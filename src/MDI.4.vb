@@ -607,4 +607,7 @@ Partial Public Class MDI
     Private Sub 今年出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 今年出货ToolStripMenuItem.Click
         HDLShow("今年", "出货")
     End Sub
+
+    Sub ExitSub()
+    End Sub
 End Class

@@ -19,6 +19,9 @@ Public Class RepShow
         AddHandler Me.Load, AddressOf RepShow_Load
     End Sub
 
+    Private Sub RepShow_Load(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
     ''' <summary>
     ''' Keeps Panel1 57 px inside the viewer's right edge. In json mode, minimizing also minimizes
     ''' MDI and shows SetupC.

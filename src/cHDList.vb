@@ -172,8 +172,8 @@ Public Class cHDList
         If Len(main.HDLSoIDList) > 0 Then
             ' The trailing comma is trimmed so the IN list parses, for example "12,15," becomes
             ' "12,15".
-            If Right(main.HDLSoIDList, 1) = "," Then
-                main.HDLSoIDList = Left(main.HDLSoIDList, Len(main.HDLSoIDList) - 1)
+            If Strings.Right(main.HDLSoIDList, 1) = "," Then
+                main.HDLSoIDList = Strings.Left(main.HDLSoIDList, Len(main.HDLSoIDList) - 1)
             End If
             daySQL = daySQL + " and ID in (" + main.HDLSoIDList + ") "
             showtitle = " 查找 " + KeyWordKey + " ID集合：" + main.HDLSoIDList

@@ -3,6 +3,8 @@ Imports System.IO
 Module main
     Public AppPath As String
     Public DBckFolder As String
+    Public DFFolder As String
+    Public defStartFrm As Boolean
     Public temppath As String
     '用于保存临时文件。
     Public seINIFile As String
@@ -376,6 +378,10 @@ Module main
             Err.Clear()
         End If
     End Sub
+
+    Function rs0(ByVal rsObjVar As Object, ByVal LieNameVal As String) As Single
+        rs0 = Num(rss(rsObjVar, LieNameVal))
+    End Function
 
     Function rss(ByVal rsObjVar As Object, ByVal LieNameVal As String)
         If IsNothing(rsObjVar) Then
