@@ -1011,8 +1011,18 @@ Namespace gregn6Lib
             AddHandler doc.BeginPrint, Sub(s As Object, e As PrintEventArgs) page = 0
             AddHandler doc.PrintPage,
                 Sub(s As Object, e As PrintPageEventArgs)
-                    e.Graphics.PageUnit = GraphicsUnit.Point
-                    DrawPage(e.Graphics, page, -e.PageSettings.HardMarginX * 0.72F, -e.PageSettings.HardMarginY * 0.72F, 72 / 2.54F)
+                    ' libgdiplus misplaces text in a printer's page units, so the page is drawn as on
+                    ' screen, into a 300 dpi picture that goes onto the paper.
+                    Dim paper As SizeF = Printer.Paper()
+                    Using bmp As New Bitmap(CInt(paper.Width / 2.54 * 300), CInt(paper.Height / 2.54 * 300))
+                        bmp.SetResolution(300, 300)
+                        Using bg As Graphics = Graphics.FromImage(bmp)
+                            bg.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                            DrawPage(bg, page, 0, 0, 300 / 2.54F)
+                        End Using
+                        e.Graphics.PageUnit = GraphicsUnit.Display
+                        e.Graphics.DrawImage(bmp, New RectangleF(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, paper.Width / 2.54F * 100, paper.Height / 2.54F * 100))
+                    End Using
                     page += 1
                     e.HasMorePages = page < PageCount()
                 End Sub
