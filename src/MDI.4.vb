@@ -590,22 +590,42 @@ Partial Public Class MDI
         SetupB_Click(sender, e)
     End Sub
 
-    Private Sub 条形视图ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 条形视图ToolStripMenuItem.Click
+    Private Sub 条形视图ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 条形视图ToolStripMenuItem.Click, 条形视图ToolStripMenuItem1.Click
         HDListImg_Click(sender, e)
     End Sub
 
 
-    Private Sub 当天出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 当天出货ToolStripMenuItem.Click
+    Private Sub 当天出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 当天出货ToolStripMenuItem.Click, 当天出货ToolStripMenuItem1.Click
         HDLShow("当天", "出货")
     End Sub
 
 
-    Private Sub 本月出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 本月出货ToolStripMenuItem.Click
+    Private Sub 本月出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 本月出货ToolStripMenuItem.Click, 本月出货ToolStripMenuItem1.Click
         HDLShow("本月", "出货")
     End Sub
 
-    Private Sub 今年出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 今年出货ToolStripMenuItem.Click
+    Private Sub 今年出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 今年出货ToolStripMenuItem.Click, 今年出货ToolStripMenuItem1.Click
         HDLShow("今年", "出货")
+    End Sub
+
+    Private Sub 全部出货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部出货ToolStripMenuItem.Click, 全部出货ToolStripMenuItem1.Click
+        HDLShow("全部", "出货")
+    End Sub
+
+    Private Sub 当天入货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 当天入货ToolStripMenuItem.Click, 当天入货ToolStripMenuItem1.Click
+        HDLShow("当天", "入货")
+    End Sub
+
+    Private Sub 本月入货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 本月入货ToolStripMenuItem.Click, 本月入货ToolStripMenuItem1.Click
+        HDLShow("本月", "入货")
+    End Sub
+
+    Private Sub 今年入货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 今年入货ToolStripMenuItem.Click, 今年入货ToolStripMenuItem1.Click
+        HDLShow("今年", "入货")
+    End Sub
+
+    Private Sub 全部入货ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部入货ToolStripMenuItem.Click, 全部入货ToolStripMenuItem1.Click
+        HDLShow("全部", "入货")
     End Sub
 
     Sub ExitSub()
