@@ -225,6 +225,17 @@ Public Class cHDList
         showtitle = showtitle & " 的货单"
 
         combinSelect = combinSelect + " order by HuaDanID "
+        If Len(BeiZhukey) > 0 And Not BeiZhukey = BeiZhukeyZeroText Then
+            Dim BeiZhuRs As New myrs
+            Dim BeiZhuIDs As String = "0"
+            BeiZhuRs.open(combinSelect, "", "", 1, 1)
+            Do While Not BeiZhuRs.eof
+                BeiZhuIDs = BeiZhuIDs & "," & main.Num(BeiZhuRs.v("HuaDanID"))
+                BeiZhuRs.movenext("")
+            Loop
+            BeiZhuRs.close("")
+            daySQL = daySQL & " and ID in (" & BeiZhuIDs & ") "
+        End If
         ''//////////////////
         If Len(HDLHuaType) = 0 Or HDLHuaType = 3 Then
             showtitle = showtitle + " 出入货单"
@@ -300,10 +311,6 @@ Public Class cHDList
 #End Region
 #Region "数据表格"
     Sub DGVstart()
-        ' This is cleared before each search, because soSQLsub restricts the query to this ID list
-        ' when it is set. readData alone does not clear it.
-        main.HDLSoIDList = ""
-        main.HDListDs.Clear()
         DGV.DataSource = Nothing
         DGV.Rows.Clear()
         DGV.Columns.Clear()
@@ -326,6 +333,10 @@ Public Class cHDList
         readData()
     End Sub
     Sub readData()
+        ' This is cleared before each search, because soSQLsub restricts the query to this ID list
+        ' when it is set; the rows of the last search go too, as Fill adds to them.
+        main.HDLSoIDList = ""
+        main.HDListDs.Clear()
         sql = soSQLsub("sql")
         Dim rs As New myrs
         rs.open2(sql, main.HDListDs)
@@ -601,8 +612,8 @@ Public Class cHDList
             '类型/////////
             If HuaType = 1 Then
                 HuaTypeStr = "入库"
-                DanXiao = yifu - jine
-                danjia = jine
+                DanXiao = jine - yifu
+                danjia = 0
                 ZhangMaRu = ZhangMaRu + jine
                 sumXiaoE = sumXiaoE + DanXiao
             Else
@@ -656,7 +667,7 @@ Public Class cHDList
             End If
         End If
         If Len(sumYing) > 0 And DanWeiYuQianKuanBool Then
-            YingXiao = YingXiao + "　欠我款 " & sumYing & "(" & souHuaDanWeikey & " 现在欠款)"
+            YingXiao = YingXiao + "　欠我款 " & DanWeiYuQianKuan & "(" & souHuaDanWeikey & " 现在欠款)"
         ElseIf Len(sumYing) > 0 And Not DanWeiYuQianKuanBool Then
             YingXiao = YingXiao + "　欠我款 " & sumYing & "(出货单欠款总和)"
         End If

@@ -9,6 +9,9 @@ Public Class dHDList
     Dim DGVds2 As New DataSet
     Private Sub dHDList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Css(Me)
+        ' DZShowSub fills the in/out totals; it builds its own rows in DZDGV, which DZDGVstart then
+        ' replaces with the bound statement.
+        DZShowSub(HDLSoIDList)
         DZDGVstart()
         '获取数据
         showtitle = cHDList.HDListBox.Text
