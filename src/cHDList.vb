@@ -65,7 +65,7 @@ Public Class cHDList
 #End Region
 #Region "按钮操作"
     Private Sub so_Click(sender As Object, e As EventArgs) Handles so.Click
-        PageSizeT.SelectedItem = PageSize
+        PageSizeT.SelectedItem = CStr(PageSize)
         PageT.SelectedItem = 1
         Call DGVstart()
         main.ErrLogSub(GetSub.Name, GetSub.Line)
