@@ -14,7 +14,7 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 
-Namespace gregn6Lib
+Namespace Global.gregn6Lib
 
     Public Enum GRFieldType
         gftString
@@ -160,11 +160,7 @@ Namespace gregn6Lib
         End Property
     End Class
 
-    ''' <summary>
-    ''' Text may hold [#name#] (parameter, else field of the current or first record) and
-    ''' [#Sum(field)#]. AlignColumn/AlignColumnEx "(GridLeft)", "(GridRight)" or a column name
-    ''' stretch the box to the detail grid's edges.
-    ''' </summary>
+    ''' <summary>AlignColumn/AlignColumnEx "(GridLeft)", "(GridRight)" or a column name stretch the box to that edge.</summary>
     Public Class IGRMemoBox
         Inherits IGRControl
         Public Property Text As String = ""
@@ -352,18 +348,6 @@ Namespace gregn6Lib
             Return Show(v, f)
         End Function
 
-        Friend Function Sum(ByVal name As String) As String
-            Dim f As IGRField = Nothing
-            Dim col As String = Column(name, f)
-            Dim total As Double = 0
-            If col IsNot Nothing Then
-                For Each r As DataRow In Data.Rows
-                    If Not IsDBNull(r(col)) AndAlso IsNumeric(r(col)) Then total += CDbl(r(col))
-                Next
-            End If
-            Return Show(total, f)
-        End Function
-
         Private Shared Function Show(ByVal v As Object, ByVal f As IGRField) As String
             If f Is Nothing Then Return CStr(v)
             If Len(f.Format) > 0 Then
@@ -501,7 +485,8 @@ Namespace gregn6Lib
             Dim s As SizeF = Paper()
             Dim m() As Double = Margins()
             If PaperOrientation = 2 Then s = New SizeF(s.Height, s.Width)
-            ps.PaperSize = New System.Drawing.Printing.PaperSize(If(Len(PaperName) > 0, PaperName, "Custom"), CInt(s.Width / 0.0254), CInt(s.Height / 0.0254))
+            ' not "Custom": mono's dialog would take the printer's 0-sized paper of that name
+            ps.PaperSize = New System.Drawing.Printing.PaperSize(If(Len(PaperName) > 0, PaperName, "User"), CInt(s.Width / 0.0254), CInt(s.Height / 0.0254))
             ps.Landscape = (PaperOrientation = 2)
             ps.Margins = New System.Drawing.Printing.Margins(CInt(m(0) / 0.0254), CInt(m(2) / 0.0254), CInt(m(1) / 0.0254), CInt(m(3) / 0.0254))
             Using dlg As New System.Windows.Forms.PageSetupDialog
@@ -511,9 +496,11 @@ Namespace gregn6Lib
             End Using
             PrinterName = ps.PrinterSettings.PrinterName
             PaperName = ps.PaperSize.PaperName
-            PaperSize = ps.PaperSize.RawKind
-            PaperWidth = ps.PaperSize.Width * 0.0254
-            PaperLength = ps.PaperSize.Height * 0.0254
+            If ps.PaperSize.Width > 0 AndAlso ps.PaperSize.Height > 0 Then
+                PaperSize = ps.PaperSize.RawKind
+                PaperWidth = ps.PaperSize.Width * 0.0254
+                PaperLength = ps.PaperSize.Height * 0.0254
+            End If
             PaperOrientation = If(ps.Landscape, 2, 1)
             PaperSource = ps.PaperSource.RawKind
             LeftMargin = ps.Margins.Left * 0.0254
@@ -729,28 +716,21 @@ Namespace gregn6Lib
             g.DrawLine(p, CSng(ox + x1 * k), CSng(oy + y1 * k), CSng(ox + x2 * k), CSng(oy + y2 * k))
         End Sub
 
+        ''' <summary>Fetches the data; raises Initialize, ProcessRecord per record and GroupBegin.</summary>
         Friend Sub Prepare()
             RaiseEvent Initialize()
-            If DetailGrid IsNot Nothing Then
-                Try
-                    DetailGrid.Recordset.Fetch(ConnectionString)
-                Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, Title)
-                End Try
-                For r As Integer = 1 To RowCount()
-                    RaiseEvent ProcessRecord()
-                Next
-                For Each g As IGRGroup In DetailGrid.Groups
-                    RaiseEvent GroupBegin(g)
-                    RaiseEvent SectionFormat(g.Header)
-                    RaiseEvent SectionFormat(g.Footer)
-                Next
-            End If
-            If PageHeader IsNot Nothing Then RaiseEvent SectionFormat(PageHeader)
-            For Each f As IGRReportFooter In ReportFooters
-                RaiseEvent SectionFormat(f)
+            If DetailGrid Is Nothing Then Return
+            Try
+                DetailGrid.Recordset.Fetch(ConnectionString)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, Title)
+            End Try
+            For r As Integer = 1 To RowCount()
+                RaiseEvent ProcessRecord()
             Next
-            If PageFooter IsNot Nothing Then RaiseEvent SectionFormat(PageFooter)
+            For Each g As IGRGroup In DetailGrid.Groups
+                RaiseEvent GroupBegin(g)
+            Next
         End Sub
 
         Private Function RowCount() As Integer
@@ -907,7 +887,7 @@ Namespace gregn6Lib
                     If Not Double.IsNaN(e) Then r.X = CSng(x + e)
                     e = ColumnEdge(memo.AlignColumnEx, True)
                     If Not Double.IsNaN(e) Then r.Width = CSng(x + e - r.X)
-                    DrawText(g, Expand(memo.Text, row), c.Font, c.TextFormat, r, memo.ShrinkFontToFit, -1, 0)
+                    DrawText(g, memo.Text, c.Font, c.TextFormat, r, memo.ShrinkFontToFit, -1, 0)
                 ElseIf c.AsSystemVarBox IsNot Nothing Then
                     DrawText(g, CStr(row + 1), c.Font, c.TextFormat, r, True, -1, 0)
                 ElseIf c.AsPictureBox IsNot Nothing Then
@@ -936,20 +916,6 @@ Namespace gregn6Lib
             Return Double.NaN
         End Function
 
-        Private Function Expand(ByVal text As String, ByVal row As Integer) As String
-            If text Is Nothing OrElse Not text.Contains("[#") Then Return text
-            Return Regex.Replace(text, "\[#(.+?)#\]", Function(mt As Match) FieldText(mt.Groups(1).Value, row))
-        End Function
-
-        Private Function FieldText(ByVal name As String, ByVal row As Integer) As String
-            Dim sm As Match = Regex.Match(name, "^Sum\((.+)\)$", RegexOptions.IgnoreCase)
-            If sm.Success AndAlso DetailGrid IsNot Nothing Then Return DetailGrid.Recordset.Sum(sm.Groups(1).Value)
-            Dim p As IGRParameter = ParameterByName(name)
-            If p IsNot Nothing Then Return p.AsString
-            If DetailGrid IsNot Nothing Then Return DetailGrid.Recordset.Text(row, name)
-            Return ""
-        End Function
-
         ''' <summary>
         ''' Text in a box: HtmlTags drops the tags (line breaks stay), vertical text puts one
         ''' character per line, ShrinkFontToFit makes the font smaller until the text fits.
@@ -961,6 +927,7 @@ Namespace gregn6Lib
                     g.FillRectangle(b, r)
                 End Using
             End If
+            r.Inflate(-0.05F * k, 0)
             If String.IsNullOrEmpty(text) OrElse r.Width <= 0 OrElse r.Height <= 0 Then Return
             If tf.HtmlTags Then
                 text = Regex.Replace(text, "<br\s*/?>", vbCrLf, RegexOptions.IgnoreCase)
@@ -991,6 +958,8 @@ Namespace gregn6Lib
                     ft.Dispose()
                     ft = f.ToFont(k, scale)
                 Loop
+                ' text taller than its box grows downwards, not over what lies above
+                If g.MeasureString(text, ft, CInt(r.Width) + 1, sf).Height > r.Height Then sf.LineAlignment = StringAlignment.Near
                 Using b As New SolidBrush(ColorTranslator.FromOle(fore))
                     g.DrawString(text, ft, b, r, sf)
                 End Using
@@ -1179,7 +1148,7 @@ Namespace gregn6Lib
 
 End Namespace
 
-Namespace Axgregn6Lib
+Namespace Global.Axgregn6Lib
 
     ''' <summary>
     ''' The viewer: a scrolling panel that shows the report's pages one under the other. (mono's
