@@ -7,7 +7,7 @@ Public Class cHDList
     Dim sql As String
     Dim page, PageSize As Integer
     Dim HDLHuaType As Integer
-    Dim SubActOn As Integer
+    Dim SubActOn As Integer = 1
     Dim PrintCou As Integer
 #End Region
 #Region "全部 窗口加载"
