@@ -19,7 +19,35 @@ Public Class RepShow
         AddHandler Me.Load, AddressOf RepShow_Load
     End Sub
 
+    ''' <summary>
+    ''' Reads what the caller posted, the default template ([setup2] seMFile) and the last
+    ''' RepPageOK, wires the report events and shows the note; the saved printer settings are put
+    ''' back afterwards, and empty ones are skipped by On Error Resume Next. A note id without a
+    ''' type takes the type from the note itself, as in Form1.
+    ''' </summary>
     Private Sub RepShow_Load(ByVal sender As Object, ByVal e As EventArgs)
+        On Error Resume Next
+        EditID = Num(request("EditID"))
+        ActEdit = (LCase(request("ActEdit")) = "true")
+        ID2 = request("HDhao")
+        If EditID = 0 Then
+            HuaType = Num(request("HuaType"))
+        Else
+            Using cn As New OleDb.OleDbConnection(ConnStr2)
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand("select HuaType from HuaDanBiao where ID=?", cn)
+                cmd.Parameters.AddWithValue("@p0", EditID)
+                HuaType = Num(cmd.ExecuteScalar() & "")
+            End Using
+        End If
+        seMFile = EditIniFile.ReadIni(seINIFile, "setup2", "seMFile", "格式1.grf")
+        RepPageOK2 = EditIniFile.ReadIni(seINIFile, "setup3", "RepPageOK", "")
+        AddHandler Report.Initialize, AddressOf ReportInitialize
+        AddHandler Report.ProcessRecord, AddressOf ReportProcessRecord
+        AddHandler Report.GroupBegin, AddressOf ReportGroupBegin
+        AddHandler Report.SectionFormat, AddressOf ReportSectionFormat
+        ShowStartSub(seMFile)
+        PSetupSave(0)
     End Sub
 
     ''' <summary>
