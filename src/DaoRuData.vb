@@ -75,7 +75,8 @@ Public Class DaoRuData
             If bool Then
                 IDInt = MaxIdAdd(DataBiaoName, pageSizetd)
                 ' Keyset cursor with optimistic locking, so AddNew and Update can be used.
-                rs2.open(DataBiaoName, Conn, 1, 3)
+                rs2 = CreateObject("ADODB.Recordset")
+                rs2.open(DataBiaoName, ConnStr2, 1, 3)
             End If
             novalint = valist.recordcount
             Me.idAllV.Text = "读取到记录数：" & novalint
@@ -105,12 +106,12 @@ Public Class DaoRuData
                             If DataTpye <> "AccEss" Then
                                 ' Ids run on from MaxIdAdd: if it returns 120, the third kept row
                                 ' gets 122.
-                                rs2.v(pageSizetd) = IDInt + F
+                                rs2(pageSizetd) = IDInt + F
                             End If
                             If LCase(DataBiaoName) = LCase("souHuaDanWei") Then
                                 ' Customers and suppliers share one table and are told apart by
                                 ' huatype, 0 or 1.
-                                rs2.v("huatype") = huatype
+                                rs2("huatype") = huatype
                             End If
                         End If
                         DGV.Rows(F).Cells(0).Value = F + 1
@@ -129,11 +130,11 @@ Public Class DaoRuData
                             If bool Then
                                 ' Sheet columns map to fields by position, so the sheet must
                                 ' follow the order of DataTdAll.
-                                rs2(Allarr(TDI)) = CTNai
+                                rs2(Replace(Allarr(TDI), "_", "")) = CTNai
                                 If LCase(DataBiaoName) = LCase("souHuaDanWei") Then
-                                    rs2.s("souHuaDanWeiPY") = Str
+                                    rs2("souHuaDanWeiPY") = Str
                                 Else
-                                    rs2.s("ShangPinNamePY") = Str
+                                    rs2("ShangPinNamePY") = Str
                                 End If
                             End If
                         Next
@@ -200,6 +201,7 @@ Public Class DaoRuData
                 DataTdAll = "souHuaDanWei -※- souHuaDiZi -※- souHuaTel -※- souHuaRen -※- NamePY -※- "
             Case "货品数据表"
                 DataBiaoName = "ShangPin"
+                TiaoMaSetName = EditIniFile.ReadIni(seINIFile, "setup2", "TiaoMaSetName", "shangpintiaoma")
                 XianMuNameStr = ""
                 XianMuCouStr = ""
                 StrI = UBound(XMuNAllS)
@@ -213,7 +215,8 @@ Public Class DaoRuData
                 For j = 0 To StrI
                     Coustr = XMuAllS(j)
                     If Len(Coustr) > 0 Then
-                        ' Project fields are named "XianMu" plus the code plus "_".
+                        ' Project fields are listed as "XianMu" plus the code plus "_"; the table's
+                        ' columns are the same names without "_".
                         XianMuCouStr = XianMuCouStr & "XianMu" & Coustr & "_ -※- "
                     End If
                 Next

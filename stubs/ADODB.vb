@@ -75,6 +75,7 @@ Namespace Global.ADODB
         Private ReadOnly rowIds As New List(Of Object)   ' SQLite rowid per row (updatable recordsets)
         Private ReadOnly changed As New List(Of Integer)   ' columns set on the current row since the last save
         Private conn As Connection
+        Private ownConn As Boolean                        ' opened here from a connection string, closed by Close
         Private table As String                           ' set when the recordset is updatable
         Private pos As Integer
         Private adding As Boolean                         ' the current row comes from AddNew and is not stored yet
@@ -83,10 +84,17 @@ Namespace Global.ADODB
 
         Public ReadOnly Property Fields As New Fields(Me)
 
-        ''' <summary>source: a table name or a query. lockType 1 = read-only; others make a one-table source updatable.</summary>
-        Public Sub Open(source As String, activeConnection As Connection, Optional cursorType As Integer = 0, Optional lockType As Integer = 1)
+        ''' <summary>source: a table name or a query; activeConnection: a Connection or a connection string.
+        ''' lockType 1 = read-only; others make a one-table source updatable.</summary>
+        Public Sub Open(source As String, activeConnection As Object, Optional cursorType As Integer = 0, Optional lockType As Integer = 1)
             Close()
-            conn = activeConnection
+            If TypeOf activeConnection Is String Then
+                conn = New Connection()
+                conn.Open(CStr(activeConnection))
+                ownConn = True
+            Else
+                conn = activeConnection
+            End If
             Dim sql = source.Trim()
             If conn.Sheets IsNot Nothing Then
                 OpenSheet(Regex.Match(sql, "\[([^\]]*?)\$?\]").Groups(1).Value)
@@ -211,6 +219,8 @@ Namespace Global.ADODB
             table = Nothing
             pos = 0
             adding = False
+            If ownConn Then conn.Close()
+            ownConn = False
         End Sub
 
         Private Sub Save()
