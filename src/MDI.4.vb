@@ -551,7 +551,7 @@ Partial Public Class MDI
             UPpcname = ReadIni(upFile, "main", "pcname" & ServerPCselect, "")
             If UPpcname <> pcnameA And (InStr(UPpcname, "/e/") > 0 Or InStr(UPpcname, "/n/") > 0) Then
                 Shdwwwpcip2 = UPpcname
-                WriteIni(Shdwwwpcip, "main", "pcnameA", UPpcname)
+                WriteIni(Shdwwwpcip, "main", "pcname" & ServerPCselect, UPpcname)
                 MsgBox("服务器IP地址已经更新,请重启软件! " & vbCrLf & "如果软件使用正常,请忽略")
             End If
             If Len(UPpcname) = 0 Or InStr(UPpcname, "/e/") = 0 And InStr(UPpcname, "/n/") = 0 Then
@@ -608,6 +608,36 @@ Partial Public Class MDI
         HDLShow("今年", "出货")
     End Sub
 
+    Private Sub ExitB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitB.Click
+        ExitSub()
+    End Sub
+
     Sub ExitSub()
+        CloseAllFrm()
+        ConnClose()
+        If webServerPid <> 0 Then
+            Try
+                Process.GetProcessById(webServerPid).Kill()
+            Catch ex As Exception
+            End Try
+            webServerPid = 0
+        End If
+        okclose = True
+        CloseTimer.Enabled = True
+    End Sub
+
+    Private Sub CloseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTimer.Tick
+        CloseTimer.Enabled = False
+        Application.Exit()
+    End Sub
+
+    Private Sub MDI_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If okclose = False Then
+            If MessageBox.Show("确定要【关闭退出】软件吗？", "提示", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.OK Then
+                ExitSub()
+            Else
+                e.Cancel = True
+            End If
+        End If
     End Sub
 End Class
