@@ -4,6 +4,7 @@ Imports System.IO
 ''' totals, and the statement (dHDList) a list opens.
 ''' </summary>
 Public Class ListsTests
+    Implements IDisposable
     Private ReadOnly Dates As New Dictionary(Of String, String) From {
         {"today", Now.ToString("yyyy-MM-dd")}, {"month", Now.ToString("yyyy-MM-01")},
         {"year", Now.ToString("yyyy-01-01")}, {"last", Now.AddYears(-1).ToString("yyyy-06-30")}}
@@ -21,6 +22,15 @@ Public Class ListsTests
             RemoveHandler F.MDI.Load, CType([Delegate].CreateDelegate(GetType(EventHandler), F.MDI, "MDI_Load"), EventHandler)
             F.MDI.Show()
         End If
+    End Sub
+
+    ' Closes what the test opened, the main window without its exit question.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.okclose = True
+        For Each w In Application.OpenForms.Cast(Of Form)().ToList()
+            w.Close()
+        Next
+        main.okclose = False
     End Sub
 
     ' A note as bEdit saves it: header, its lines, and the party's balance.
