@@ -15,6 +15,21 @@ Public Class MyDataGrid
     End Sub
 
     ''' <summary>
+    ''' mono keeps the index of the first column scrolled into view when the columns are cleared,
+    ''' and painting a grid with fewer columns than that fails: rebuilding a grid scrolled to the
+    ''' right (DGVSQL.Show after saving) ended the program. The grid goes back to its first column.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Dim FirstCol = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If FirstCol IsNot Nothing AndAlso FirstCol.GetValue(Me) > 0 AndAlso FirstCol.GetValue(Me) >= ColumnCount Then
+            FirstCol.SetValue(Me, 0)
+            HorizontalScrollBar.Value = 0
+            HorizontalScrollingOffset = 0
+        End If
+        MyBase.OnPaint(e)
+    End Sub
+
+    ''' <summary>
     ''' mono raises CellValueChanged again when a handler stores an equal value (True over True) in
     ''' the cell it is handling, and the handlers that tick their row would call themselves without
     ''' end; .NET raises it only for a changed value.
