@@ -41,6 +41,9 @@ Public Class Login
 
             UTableN = " Admin "
             KeyName = "UserID,UserName,pwd,UserType"
+        Else
+            UTableN = " Admin "
+            KeyName = "UserID,UserName,pwd,UserType as UserQX"
         End If
         Me.Text = " 登录 验证  -  " + SoftTitle & " " & AppVer
         PictureBox1.BackColor = Color.Transparent     '  将背景设成透明
@@ -103,6 +106,7 @@ Public Class Login
                 MsgBox("用户名或密码多次错误！" & vbCrLf & vbCrLf & "请明天再登录!")
                 Exit Sub
             End If
+            CodeN2 = CodeN2 + 1
             If Len(UserName) = 0 Or Len(UserPwd) = 0 Then
                 MsgBox("用户名 密码 不能为空！")
                 Exit Sub
@@ -112,7 +116,7 @@ Public Class Login
                 Exit Sub
             End If
             If Len(UserPwd) > 0 Then
-                Pwd5 = myMD5(UserPwd)
+                Pwd5 = MD5(UserPwd)
                 pdabcd = Pwd5
                 unabcd = UserName
             End If
@@ -196,8 +200,7 @@ Public Class Login
 
                 If savelogin.Checked = True Then
                     EditIniFile.WriteIni(OldupFile, "main", "autolog", "1")    '“main”为ini的节点
-                    UserName = JiaMi(UserName, KeyA)
-                    EditIniFile.WriteIni(OldupFile, "main", "unabcd", UserName)   'ini;  
+                    EditIniFile.WriteIni(OldupFile, "main", "unabcd", JiaMi(UserName, KeyA))   'ini;  
                     UserPwd = JiaMi(Pwd5, KeyA)
                     EditIniFile.WriteIni(OldupFile, "main", "pdabcd", UserPwd)  'ini Pwd5 ; 
                     EditIniFile.WriteIni(OldupFile, "main", "uqabcd", UserQX)
@@ -278,8 +281,9 @@ Public Class Login
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Timer1.Enabled = False
         EditIniFile.WriteIni(OldupFile, "main", "autolog", "") 'ini    '“main”为ini的节点
-        EditIniFile.WriteIni(OldupFile, "main", "User", "")  'ini;
-        EditIniFile.WriteIni(OldupFile, "main", "Pwd5", "")  'ini Pwd5 ;
+        EditIniFile.WriteIni(OldupFile, "main", "unabcd", "")  'ini;
+        EditIniFile.WriteIni(OldupFile, "main", "pdabcd", "")  'ini Pwd5 ;
+        EditIniFile.WriteIni(OldupFile, "main", "uqabcd", "")
         MDI.ResSoftB_Click(sender, e)
     End Sub
 End Class
