@@ -191,9 +191,6 @@ Module main
     End Sub
 
     Sub XianMuSub() '得到栏目
-        If Not File.Exists(seINIFile) Then
-            Exit Sub
-        End If
         Dim XianMuN As String = ""
         Dim ShowXianMuN As String = ""
         Dim XianMuNO As String = ""
