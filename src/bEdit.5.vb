@@ -38,8 +38,8 @@ Partial Public Class bEdit
             ' zeros are kept by padding back to the original length, e.g. "0099" becomes 100 and
             ' then "0100". A longer result such as "999" to 1000 is not padded.
             While Not checkHuaDanHao(HuaType, HuaDanHao) ' 保存之前检查货单号是否存在 如果存在自动加1
-                ' Only a non-empty, numeric slip number is incremented, and only while sessShdsk
-                ' is not "lock".
+                ' A non-empty, numeric slip number is incremented while sessShdsk is not "lock";
+                ' any other taken number is replaced by the next automatic number.
                 If Len(Trim(HuaDanHao)) > 0 And isNum(HuaDanHao) And Not (sessShdsk = "lock") Then
                     Dim Len1, dstr
                     Len1 = Len(HuaDanHao)
@@ -48,8 +48,12 @@ Partial Public Class bEdit
                         dstr = HuaDanHao
                         HuaDanHao = "0" & dstr
                     Next
+                Else
+                    HuaDanHao = AutoHuaDanHao(HuaType, 1)
                 End If
             End While
+            ' saveDanWeiData files the payment under the number in the box.
+            HuaDanHaoT.Text = HuaDanHao
         End If
         rs.s("ShangPinNameAll", ShangPinNameAll)
         ' ChengBenJiaHeJi is still 0 here. The real total is known only after the rows below and
@@ -114,8 +118,8 @@ Partial Public Class bEdit
                     ChengBenJia = getChengBenJia(ShangPinNamev) '成本价和计算时赋值
                 End If
             End If
-            ' Rows without a product add 0 to the cost total.
-            ChengBenJiaHeJi += ChengBenJia
+            ' Rows without a product add 0 to the cost total, which is cost price times quantity.
+            ChengBenJiaHeJi += ChengBenJia * Num(GetToObj("ShuLiang_" & i))
         Next
 
         ' The cost total is written in a second step because it comes from the product cost of

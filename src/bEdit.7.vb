@@ -244,7 +244,7 @@ Partial Public Class bEdit
     End Sub
 
     ''' <summary>
-    ''' Returns the stock quantity (ShangPinKuCun) of the matching product, not its cost price.
+    ''' Returns the cost price (ChengBenJia) of the matching product.
     ''' </summary>
     Private Function getChengBenJia(spnv As String)
         Dim jsons As String
@@ -257,7 +257,7 @@ Partial Public Class bEdit
         jsons = getdata1("sp", "qb", "1", "", "spn", spnv, "", "", "", "")
         rs.open(sql1, jsons, "", 1, 1)
 
-        getChengBenJia = Num(rs.v("ShangPinKuCun"))
+        getChengBenJia = Num(rs.v("ChengBenJia"))
         rs.close()
     End Function
 

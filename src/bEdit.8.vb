@@ -95,7 +95,7 @@ Partial Public Class bEdit
     End Sub
 
     Private Function GetQianKuan(ByVal souHuaDanWeiVar As String,
-                                 Optional ByVal HuaTypeVar As Integer = 0) As Integer
+                                 Optional ByVal HuaTypeVar As Integer = 0) As Single
         Dim sDatas As String
         Dim QKmyrs As New myrs
         Dim sSql As String
