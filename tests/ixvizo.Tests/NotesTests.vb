@@ -11,6 +11,7 @@ Public Class NotesTests
         ' What the start (MDI.3 LocalSe, XianMuSub, ZuSN.SoftStart) sets before the first note opens.
         main.pxShu3 = 4
         main.XiaoShuWS = 2
+        main.DanTableStyle = ""
         main.XMuAllS = Nothing
         main.XianMuSub()
         ZuSN.SoftStart()
