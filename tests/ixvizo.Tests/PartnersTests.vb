@@ -125,6 +125,9 @@ Public Class PartnersTests
         Assert.Equal("380", p.YuQianKuanOldT.Text)
         Assert.Equal(1, p.DGV.RowCount)
         Assert.False(p.SaveB.Enabled)
+        Click(f.so)
+        Assert.Equal("余欠款 380", f.YuQianKuanV.Text)
+        Assert.Equal("380", f.DGV.Rows(0).Cells("YuQianKuanV").Value.ToString)
     End Sub
 
     <Fact>
