@@ -35,7 +35,7 @@ Partial Public Class gSetup
         WriteIni(seINIFile, "setup", "DanTableStyle", DanTableStyle)
         WriteIni(seINIFile, "setup2", "TiaoMaSetName", TiaoMaSetName)
 
-        seMFile = seMFileBox.Text
+        If seMFileBox.SelectedIndex < 0 Then seMFile = seMFileBox.Text
         WriteIni(seINIFile, "setup2", "seMFile", seMFile)
         '********** 保存 明细
         Dim iL = 1, seMFilePath, pwdnew, XianMuName As String
@@ -85,7 +85,7 @@ Do While iL <= 10
                 If Len(XianMuName) = 0 And iL = 4 Then XianMuName = "高"
                 If Len(XianMuName) = 0 And iL = 5 Then XianMuName = "根数"
             End If
-            If XianMuName = ShuLiangNameT.Text Then XianMuName = XianMuName & iL
+            If Len(XianMuName) > 0 And XianMuName = ShuLiangNameT.Text Then XianMuName = XianMuName & iL
             ToObjEdit(XianMuShow, "XianMuName" & iL & "T", XianMuName, "")
             iL = iL + 1
 Loop

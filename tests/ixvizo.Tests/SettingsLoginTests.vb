@@ -84,6 +84,17 @@ Public Class SettingsLoginTests
         Assert.Equal("颜色", note.Table0.Controls("XianMu1").Text)
     End Sub
 
+    ''' <summary>
+    ''' From a fresh start: the template picked from the list is saved as the file RepShow loads, and
+    ''' the extra columns left empty stay off.
+    ''' </summary>
+    <Fact>
+    Public Sub APickedTemplateIsSavedAsItsFileAndEmptyColumnsStayOff()
+        Dim g = SaveSettings(Sub(s) s.seMFileBox.SelectedIndex = 1)
+        Assert.Equal("格式2.grf", EditIniFile.ReadIni(main.seINIFile, "setup2", "seMFile", ""))
+        Assert.Equal("", g.XianMuName1T.Text)
+    End Sub
+
     <Fact>
     Public Sub LoginRefusesWithTheCodesOwnMessages()
         Dim f As New Login
