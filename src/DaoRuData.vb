@@ -91,7 +91,9 @@ Public Class DaoRuData
                 Dim DataTdi, TDIV As Integer
                 Str = ""
                 TDIV = Int(valist.Fields.count)
-                DataTdi = UBound(Split(DataTdAll, " -※- "))
+                ' The last field, NamePY (拼音首写), is no column of the table: the initials are
+                ' written from the first column, so a sheet column under that header is left out.
+                DataTdi = UBound(Split(DataTdAll, " -※- ")) - 1
                 ' Caps the copied fields at the sheet's column count, so Fields.Item(TDI) stays in
                 ' range.
                 If TDIV < DataTdi Then DataTdi = TDIV

@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class MyDataGrid
     Inherits DataGridView
-    Private ValueChangedCells As New List(Of Point)
+    Private SeenValues As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridViewCell, Object)
 
     ''' <summary>
     ''' mono shows a column made from the data source with its Name as header, so the renaming in
@@ -30,18 +30,19 @@ Public Class MyDataGrid
     End Sub
 
     ''' <summary>
-    ''' mono raises CellValueChanged again when a handler stores an equal value (True over True) in
-    ''' the cell it is handling, and the handlers that tick their row would call themselves without
-    ''' end; .NET raises it only for a changed value.
+    ''' mono raises CellValueChanged whenever a cell is given an equal value (True over True, the
+    ''' same row number again); .NET raises it only for a changed value. Otherwise the handlers that
+    ''' tick their row call themselves without end, and a list filled twice (its page-size box and
+    ''' its Load) ticks every row and opens a form per row. The value each cell last raised it with
+    ''' is kept to compare.
     ''' </summary>
     Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
-        Dim cell As New Point(e.ColumnIndex, e.RowIndex)
-        If ValueChangedCells.Contains(cell) Then Exit Sub
-        ValueChangedCells.Add(cell)
-        Try
-            MyBase.OnCellValueChanged(e)
-        Finally
-            ValueChangedCells.Remove(cell)
-        End Try
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
+            Dim cell = Rows(e.RowIndex).Cells(e.ColumnIndex), seen As Object = Nothing
+            If SeenValues.TryGetValue(cell, seen) AndAlso Equals(seen, cell.Value) Then Exit Sub
+            SeenValues.Remove(cell)
+            SeenValues.Add(cell, cell.Value)
+        End If
+        MyBase.OnCellValueChanged(e)
     End Sub
 End Class
