@@ -3,4 +3,46 @@
 ''' </summary>
 Public Class MyDataGrid
     Inherits DataGridView
+    Private SeenValues As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridViewCell, Object)
+
+    ''' <summary>
+    ''' mono shows a column made from the data source with its Name as header, so the renaming in
+    ''' DGVLieSub put field names in the headers; .NET keeps the data source's column name as header.
+    ''' </summary>
+    Protected Overrides Sub OnColumnAdded(e As DataGridViewColumnEventArgs)
+        If e.Column.IsDataBound Then e.Column.HeaderText = e.Column.HeaderText
+        MyBase.OnColumnAdded(e)
+    End Sub
+
+    ''' <summary>
+    ''' mono keeps the index of the first column scrolled into view when the columns are cleared,
+    ''' and painting a grid with fewer columns than that fails: rebuilding a grid scrolled to the
+    ''' right (DGVSQL.Show after saving) ended the program. The grid goes back to its first column.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Dim FirstCol = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If FirstCol IsNot Nothing AndAlso FirstCol.GetValue(Me) > 0 AndAlso FirstCol.GetValue(Me) >= ColumnCount Then
+            FirstCol.SetValue(Me, 0)
+            HorizontalScrollBar.Value = 0
+            HorizontalScrollingOffset = 0
+        End If
+        MyBase.OnPaint(e)
+    End Sub
+
+    ''' <summary>
+    ''' mono raises CellValueChanged whenever a cell is given an equal value (True over True, the
+    ''' same row number again); .NET raises it only for a changed value. Otherwise the handlers that
+    ''' tick their row call themselves without end, and a list filled twice (its page-size box and
+    ''' its Load) ticks every row and opens a form per row. The value each cell last raised it with
+    ''' is kept to compare.
+    ''' </summary>
+    Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
+            Dim cell = Rows(e.RowIndex).Cells(e.ColumnIndex), seen As Object = Nothing
+            If SeenValues.TryGetValue(cell, seen) AndAlso Equals(seen, cell.Value) Then Exit Sub
+            SeenValues.Remove(cell)
+            SeenValues.Add(cell, cell.Value)
+        End If
+        MyBase.OnCellValueChanged(e)
+    End Sub
 End Class
