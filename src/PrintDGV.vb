@@ -41,7 +41,7 @@ Public Class PrintDGV
             Dim row As DataGridViewRow = Grid.Rows(RowV)
             RowV += 1
             If row.IsNewRow Then Continue Do
-            DrawRow(cols.Select(Function(c) row.Cells(c.Index).FormattedValue & ""), False)
+            DrawRow(cols.Select(Function(c) CStr(row.Cells(c.Index).FormattedValue)), False)
         Loop
         e.HasMorePages = RowV < Grid.Rows.Count AndAlso Not Grid.Rows(RowV).IsNewRow
     End Sub
