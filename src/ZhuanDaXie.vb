@@ -1,5 +1,5 @@
 ''' <summary>
-''' An amount in Chinese capital numerals as printed on notes, e.g. 1203.5 gives 壹仟贰佰零叁元伍角.
+''' An amount in Chinese capital numerals as printed on notes, e.g. 1203.5 gives 壹仟贰佰零叁元伍角整.
 ''' </summary>
 Module ZhuanDaXie
     Private Const ShuZi As String = "零壹贰叁肆伍陆柒捌玖"
