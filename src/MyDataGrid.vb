@@ -4,6 +4,8 @@
 Public Class MyDataGrid
     Inherits DataGridView
     Private SeenValues As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridViewCell, Object)
+    ' mono's private field behind the first scrolled column; Nothing on .NET.
+    Private Shared ReadOnly FirstCol As Reflection.FieldInfo = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
     ''' <summary>
     ''' mono shows a column made from the data source with its Name as header, so the renaming in
@@ -20,7 +22,6 @@ Public Class MyDataGrid
     ''' right (DGVSQL.Show after saving) ended the program. The grid goes back to its first column.
     ''' </summary>
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        Dim FirstCol = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         If FirstCol IsNot Nothing AndAlso FirstCol.GetValue(Me) > 0 AndAlso FirstCol.GetValue(Me) >= ColumnCount Then
             FirstCol.SetValue(Me, 0)
             HorizontalScrollBar.Value = 0
