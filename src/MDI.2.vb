@@ -60,8 +60,9 @@ Partial Public Class MDI
             '本地的控件信息   
             LocalCopySet()
             If isBuy = True Then
-                ' Login is shown modeless, so Load finishes while the shell stays hidden.
-                Me.Visible = False
+                ' Login is shown modeless, so Load finishes while the shell stays hidden. A main form
+                ' is made visible after its Load, so the hiding is posted to run after that.
+                Me.BeginInvoke(New MethodInvoker(AddressOf Hide))
                 Dim frmLogin As New Login
                 frmLogin.Show()
             Else
