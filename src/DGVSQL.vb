@@ -302,7 +302,8 @@ Public Class DGVSQL
         End If
         k1 = 0
         For Each myArray1N In myArray
-            If Len(myArray1N) > 0 Then
+            ' A taken name is written once, below, with its suffix.
+            If Len(myArray1N) > 0 And Not (AddNew = 1 And myArray1N = RiDuanNX) Then
                 myArray1NV = myArray1N & "V"
                 myed = Trim(DGV.Rows(DGVTRcou).Cells(myArray1NV).Value)
                 rs1.s(myArray1N, myed)

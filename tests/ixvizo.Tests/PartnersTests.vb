@@ -103,6 +103,19 @@ Public Class PartnersTests
     End Sub
 
     <Fact>
+    Public Sub ASecondPartnerOfATakenNameIsSavedWithATimeSuffix()
+        Dim f = OpenPartners(0)
+        For Each i In {1, 2}
+            Click(f.Add)
+            SetCells(f.DGV, 0, "souHuaDanWei", "西城超市")
+            Click(f.Save)
+        Next
+        Dim saved = Split(main.Conexe("select group_concat(souHuaDanWei) from souHuaDanWei"), ",")
+        Assert.Equal("西城超市", saved(0))
+        Assert.Matches("^西城超市\d{8}$", saved(1))
+    End Sub
+
+    <Fact>
     Public Sub APaymentLowersTheBalanceAndIsLedgered()
         Dim f = OpenPartners(0)
         Click(f.Add)
