@@ -6,6 +6,7 @@ Public Class MyDataGrid
     Private SeenValues As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridViewCell, Object)
     ' mono's private field behind the first scrolled column; Nothing on .NET.
     Private Shared ReadOnly FirstCol As Reflection.FieldInfo = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private Shared ReadOnly IsMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
     ''' <summary>
     ''' mono shows a column made from the data source with its Name as header, so the renaming in
@@ -45,5 +46,14 @@ Public Class MyDataGrid
             SeenValues.Add(cell, cell.Value)
         End If
         MyBase.OnCellValueChanged(e)
+    End Sub
+
+    ''' <summary>
+    ''' mono never raises CellContentDoubleClick, so the lists that open a party's notes or a note
+    ''' on a double-click did nothing. Under mono a double-click on a cell raises it here.
+    ''' </summary>
+    Protected Overrides Sub OnCellDoubleClick(e As DataGridViewCellEventArgs)
+        MyBase.OnCellDoubleClick(e)
+        If IsMono AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellContentDoubleClick(e)
     End Sub
 End Class
