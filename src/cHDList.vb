@@ -692,6 +692,7 @@ Public Class cHDList
             If My.Application.OpenForms("dHDList") Is Nothing = False Then
                 dHDList.Close()
             End If
+            dHDList.ListForm = Me
             main.showMidfrm(dHDList, "明细功能 / 对账单 / 出入库量", "")
         End If
         SubActOn = 0

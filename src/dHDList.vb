@@ -7,6 +7,8 @@ Public Class dHDList
     Dim showtitle As String
     Dim NowMM As String
     Dim DGVds2 As New DataSet
+    ' The note list that opened this statement; its title and page name the statement and exports.
+    Public ListForm As cHDList
     Private Sub dHDList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Css(Me)
         ' DZShowSub fills the in/out totals; it builds its own rows in DZDGV, which DZDGVstart then
@@ -14,7 +16,7 @@ Public Class dHDList
         DZShowSub(HDLSoIDList)
         DZDGVstart()
         '获取数据
-        showtitle = cHDList.HDListBox.Text
+        showtitle = ListForm.HDListBox.Text
         DZBox.Text = showtitle
         NowMM = Now.ToString("yyyy-MM")
     End Sub
@@ -245,10 +247,10 @@ Public Class dHDList
     End Sub
  
     Private Sub GoToExcelDZ_Click(sender As Object, e As EventArgs) Handles GoToExcelDZ.Click
-        DataToExl(DZDGV, NowMM & " 对账单报表_第 " & cHDList.PageT.Text & "页")
+        DataToExl(DZDGV, NowMM & " 对账单报表_第 " & ListForm.PageT.Text & "页")
     End Sub
     Private Sub GoToExcelKL_Click(sender As Object, e As EventArgs) Handles GoToExcelKL.Click
-        DataToExl(KLDGV, NowMM & " 出入库量报表_第 " & cHDList.PageT.Text & "页")
+        DataToExl(KLDGV, NowMM & " 出入库量报表_第 " & ListForm.PageT.Text & "页")
     End Sub
     Private Sub dHDList_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         DZBox.Width = Me.Width - 10

@@ -139,6 +139,7 @@ Public Class ListsTests
         frm.showDGVsub()
         Dim d = F.dHDList
         d.showDGVsub()
+        Assert.Equal(frm.HDListBox.Text, d.DZBox.Text) ' the title of the list that opened it
         Assert.Equal({"5 螺栓 50", "5 螺母 10", "1 螺栓 2", "1 螺母 3"},
                      From r As DataGridViewRow In d.DZDGV.Rows Select r.Cells("HuaDanIDV").Value & " " & r.Cells("ShangPinNameV").Value & " " & r.Cells("ShuLiangV").Value)
         Assert.Equal({"500005", "500005", "100001", "100001"}, From r As DataGridViewRow In d.DZDGV.Rows Select CStr(r.Cells("HuaDanHaoV").Value))
