@@ -323,7 +323,8 @@ Public Class GridReport54927
                 End If
                 bug(XHName)
                 column = detailgrid.Columns.Add()
-                column.Name = XHName
+                ' The price column goes by DinJia, the name RepShow finds it by to hide the amounts.
+                column.Name = If(XHName = "价格", "DinJia", XHName)
                 column.Width = WidthXianMu
                 columntitlecell = column.TitleCell
                 ' The title shows the configured text while the column binds to XHName, so for the

@@ -89,6 +89,26 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub HidingAmountsEmptiesPriceAndAmountOnATemplateMadeBySetup()
+        ZuSN.SoftStart()
+        main.XianMuSub()
+        Dim made As New gregn6Lib.GridppReport()
+        GridReport.GridReport54927.createReport(made, 0.6, 0.5, 0.5)
+        made.SaveToFile(Path.Combine(AppDir, "数据备份", "格式1.grf"))
+        EditIniFile.WriteIni(main.seINIFile, "setup2", "seMFile", "格式1.grf")
+        main.PostTo("RepShow", "ActEdit=False&HuaType=0&EditID=" & SaveNote(0, "100001", "远东五金"))
+        Dim f As New RepShow
+        f.Show()
+        Dim cells = Function() From c In {"DinJia", "金额"} Let rep = f.AxGRPrintViewer1.Report
+                               Select rep.DetailGrid.Recordset.Text(0, rep.ColumnByName(c).ContentCell.DataField)
+        f.noJinEB.PerformClick()
+        Assert.Equal({"", ""}, cells())
+        f.noJinEB.PerformClick()
+        Assert.Equal({"15.00", "75.00"}, cells())
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub TemplateMadeBySetupSurvivesTheFileRoundTrip()
         Dim first As String = Path.Combine(AppDir, "数据备份", "格式1.grf")
         EditIniFile.WriteIni(main.seINIFile, "setup", "GongSiName", "华信商贸")
