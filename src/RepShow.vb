@@ -687,7 +687,8 @@ DanKaiShi:    HuaNo = rs.v("HuaDanHao") '送货单号
     ''' In json mode, closing deletes json.dat and exits the whole application.
     ''' </summary>
     Private Sub RepShow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If DataTpye = "json" Then
+        ' Application.Exit closes this window again under mono; okclose ends that second pass.
+        If DataTpye = "json" And Not okclose Then
             Dim FilePath As String = AppPath & "\json.dat"
             If IO.File.Exists(FilePath) Then
                 IO.File.Delete(FilePath)
