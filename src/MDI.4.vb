@@ -349,6 +349,7 @@ Partial Public Class MDI
         Else
             showMidfrm(New showForm1, "重启软件", "logout.asp?logout=yes")
         End If
+        StopWebServer()
         okclose = True
         Application.Restart()
 
@@ -635,6 +636,13 @@ Partial Public Class MDI
     Sub ExitSub()
         CloseAllFrm()
         ConnClose()
+        StopWebServer()
+        okclose = True
+        CloseTimer.Enabled = True
+    End Sub
+
+    ''' <summary>Ends the local print server that WebShowSub started, if any.</summary>
+    Sub StopWebServer()
         If webServerPid <> 0 Then
             Try
                 Process.GetProcessById(webServerPid).Kill()
@@ -642,8 +650,6 @@ Partial Public Class MDI
             End Try
             webServerPid = 0
         End If
-        okclose = True
-        CloseTimer.Enabled = True
     End Sub
 
     Private Sub CloseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTimer.Tick
