@@ -68,15 +68,19 @@ Module json
         End If
 
         Dim htpstr1 As String = softIndexUrl _
-                                    & "dshow2.asp?bm=" & bmv & "&fn=" & fnv & "&fs=" & fsv & "&by=" & byv & _
-                                    "&kn1=" & kn1v & "&kn2=" & kn2v & "&psize=" & psizev & "&page=" & pagev & _
-                                    "&k1=" & k1v & "&k2=" & k2v
+                                    & "dshow2.asp?bm=" & UrlGb(bmv) & "&fn=" & UrlGb(fnv) & "&fs=" & UrlGb(fsv) & "&by=" & UrlGb(byv) & _
+                                    "&kn1=" & UrlGb(kn1v) & "&kn2=" & UrlGb(kn2v) & "&psize=" & UrlGb(psizev) & "&page=" & UrlGb(pagev) & _
+                                    "&k1=" & UrlGb(k1v) & "&k2=" & UrlGb(k2v)
         htpstr1 = addKeyUrl(htpstr1) '再加必要的密码
 
         bug(htpstr1)
 
         Dim jsonstr2 As String = GetWebUrl(htpstr1, "")
         Return (jsonstr2)
+    End Function
+
+    Function UrlGb(ByVal v As String) As String
+        Return System.Web.HttpUtility.UrlEncode(v, System.Text.Encoding.GetEncoding("gb2312"))
     End Function
 
 
@@ -95,7 +99,7 @@ Module json
         htpstr1 = addKeyUrl(htpstr1) '再加必要的密码
 
         Dim sendstr As String
-        If Len(htpstr1) > 16300 Then
+        If Len(htpstr1) + Len(sqlurl) > 16300 Then
             htpstr1 += "&pyes=yes"
             sendstr = "sq=" & sqlv
         Else
@@ -201,7 +205,7 @@ Module json
                 oJson.Append("{")
                 For j = 0 To dtb.Columns.Count - 1
 
-                    datastr = dtb.Rows(i)(j).ToString
+                    datastr = dtb.Rows(i)(j).ToString.Replace("\", "\\").Replace("'", "\'")
 
                     oJson.Append(dtb.Columns(j).ColumnName.ToString + ":'" + datastr + "'")
                     If j < dtb.Columns.Count - 1 Then
