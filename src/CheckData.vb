@@ -48,8 +48,8 @@ Public Class CheckData
 
             If DataTpye = "MsSql" Then
                 '生成新的连接 对象
-                Conn = CreateObject("ADODB.CONNECTION")
-                Conn.Open(ConnStr2)
+                conn3 = CreateObject("ADODB.CONNECTION")
+                conn3.Open(ConnStr2)
             ElseIf DataTpye = "AccEss" Then
                 ' conn3 belongs to this form and is closed at the end. Every schema and data step
                 ' below goes through it.
@@ -383,10 +383,10 @@ Public Class CheckData
     End Sub
 
     ''' <summary>
-    ''' Timer2 runs from form creation at 1000 ms. DateDiff returns runTimes minus now in whole
-    ''' minutes, so the shown value is 0 or negative.
+    ''' Timer2 runs from form creation at 1000 ms. DateDiff returns now minus runTimes in whole
+    ''' minutes, so the shown value is the elapsed minutes.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        msgshow2.Text = DateDiff("n", Now.ToString("yyyy-MM-dd HH:mm:ss"), runTimes).ToString
+        msgshow2.Text = DateDiff("n", runTimes, Now.ToString("yyyy-MM-dd HH:mm:ss")).ToString
     End Sub
 End Class
