@@ -67,9 +67,9 @@ Public Class DataOk
                     sJieXiHou = Split(RowStr, "※")
                     For I = 0 To sJieXiHou.Length - 1
                         rowName = sJieXiHou(I)
-                        If Len(rowName) > 0 Then
-                            ' Values come from the first record only, so each listed table is
-                            ' expected to hold at least one row.
+                        If Len(rowName) > 0 AndAlso Not rs.EOF Then
+                            ' Values come from the first record only; a table with no rows
+                            ' lists no values.
                             RowData = Trim(rs(rowName).Value.ToString())
                             ' Values of these fields print as Single, e.g. "12.50" prints 12.5; an
                             ' empty or non-numeric value prints 0. Matching ignores case.
@@ -92,6 +92,7 @@ Public Class DataOk
             rsA.movenext()
         End While
         rsA.close()
+        adoCn.close()
         rs = Nothing
         rsA = Nothing
         rst = Nothing
