@@ -51,7 +51,7 @@ Public Sub DataToExl(ByVal m_DataView As DataGridView, ByVal ToNameVar As String
                     ' headers.
                     thisrow += Convert.ToString(" ") + Convert.ToChar(9)
                 Else
-                    thisrow += m_DataView.Rows(j).Cells(0).Value.ToString + Convert.ToChar(9)
+                    thisrow += m_DataView.Rows(j).Cells(0).Value.ToString.Replace(vbCrLf, " ").Replace(vbTab, " ") + Convert.ToChar(9)
                 End If
             End If
             Dim str As String
@@ -63,10 +63,10 @@ Public Sub DataToExl(ByVal m_DataView As DataGridView, ByVal ToNameVar As String
                     Else
                         str = ""
                         str = m_DataView.Rows(j).Cells(k).Value.ToString
-                        If str.IndexOf(vbCrLf) > 0 Then
+                        If str.IndexOf(vbCrLf) >= 0 Then
                             str = str.Replace(vbCrLf, " ")
                         End If
-                        If str.IndexOf(vbTab) > 0 Then
+                        If str.IndexOf(vbTab) >= 0 Then
                             str = str.Replace(vbTab, " ")
                         End If
                         thisrow += str + Convert.ToChar(9)
