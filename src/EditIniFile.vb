@@ -171,7 +171,8 @@ Module EditIniFile
 	'从路径中取出文件名称（不带扩展名）
 	Public Function GetFileName(ByVal PathStringV As String) As String
 		Dim tmpFileNameStrVar As String = GetFileName2(PathStringV)
-		Dim tmpExtNameVar As String = Microsoft.VisualBasic.Right(PathStringV, Len(PathStringV) - InStrRev(PathStringV, "."))
+		If InStrRev(tmpFileNameStrVar, ".") = 0 Then Return tmpFileNameStrVar
+		Dim tmpExtNameVar As String = Microsoft.VisualBasic.Right(tmpFileNameStrVar, Len(tmpFileNameStrVar) - InStrRev(tmpFileNameStrVar, "."))
 		' For "C:\a\b.txt" the name is "b.txt" and the extension "txt", so Left keeps 5 - 3 - 1 =
 		' 1 character, "b". Only the last dot counts, so "a.b.txt" gives "a.b".
 		GetFileName = Microsoft.VisualBasic.Left(tmpFileNameStrVar, Len(tmpFileNameStrVar) - Len(tmpExtNameVar) - 1)
