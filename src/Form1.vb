@@ -113,7 +113,7 @@ Public Class Form1
         Dim addTopCout As Single = 1.5
 
         '####################################################
-        Dim CheckT As Integer = 0
+        Dim CheckT As Single = 0
         GongSiNameV.Top = Int(TextHuaHang * CheckT)
         GongSiNameV.Text = GongSiName & "　　　　" & DanTitleS
         GongSiNameV.Font = New Font(DanTitleFontS, pxTOpt(DanTitleFSize))
@@ -135,9 +135,9 @@ Public Class Form1
                 sql = "select top 1" & sqlXuan & " from HuaDanBiao where HuaType=1 order by HuaType,id desc"
             Else
                 If HuaType = 0 Then
-                    sql = "select top 1 " & sqlXuan & " from HuaDanBiao where (HuaType=0 or HuaType=null) order by HuaType,id desc"
+                    sql = "select top 1 " & sqlXuan & " from HuaDanBiao where (HuaType=0 or HuaType is null) order by HuaType,id desc"
                 Else
-                    sql = "select top 1 " & sqlXuan & " from HuaDanBiao order by HuaType,id desc"
+                    sql = "select top 1 " & sqlXuan & " from HuaDanBiao order by id desc"
                 End If
             End If
         End If
@@ -322,7 +322,7 @@ Public Class Form1
                 addLabel(Table, "ShangPinName" & i, rs("ShangPinName").value, NeiRongFontS, CInt(NeiRongFSize), ShangPinWidth)
                 For Each XMuR In XMuAllS
                     If Len(XMuR) > 0 Then
-                        Dim chuanC As String = EditIniFile.ReadIni(seINIFile, "XianMuShow", XianMu & "Width" & XMuR, 15) * pxShu2
+                        Dim chuanC As String = EditIniFile.ReadIni(seINIFile, "XianMuShow", XianMu & "Width" & XMuR, 14) * pxShu2
                         jj += 1
                         addLabel(Table, XianMu & XMuR & "_" & i, rss(rs, XianMu & XMuR), NeiRongFontS, CInt(NeiRongFSize), chuanC)
                     End If
@@ -330,7 +330,7 @@ Public Class Form1
                 addLabel(Table, "DanJia_" & i, rs("DanJia").value, NeiRongFontS, CInt(NeiRongFSize), DanJiaWidth)
                 addLabel(Table, "ShuLiang_" & i, rs("ShuLiang").value, NeiRongFontS, CInt(NeiRongFSize), ShuLiangWidth)
                 addLabel(Table, "ZongE_" & i, rs("ZongE").value, NeiRongFontS, CInt(NeiRongFSize), ZongEWidth)
-                addLabel(Table, "BeiZhu_" & i, rs("BeiZhu").value, NeiRongFontS, CInt(NeiRongFSize), DanJiaWidth)
+                addLabel(Table, "BeiZhu_" & i, rs("BeiZhu").value, NeiRongFontS, CInt(NeiRongFSize), BeiZhuWidth)
                 rs.MoveNext()
             End While
         End If
