@@ -28,10 +28,9 @@ Public Class GetSub
         Dim t As New StackTrace(True)
         Dim MyStackFrame As StackFrame = t.GetFrame(0)
         Dim mStackFrame As StackFrame = t.GetFrame(1)
-        ' The line number reported is taken from frame 3, three calls above Name2, while the file
-        ' and method name come from frame 1. A shorter stack gives Nothing here, and the later
-        ' call throws.
-        Dim m1StackFrame As StackFrame = t.GetFrame(3)
+        ' The line number, file and method name reported all come from frame 1, the method that
+        ' called Name2.
+        Dim m1StackFrame As StackFrame = t.GetFrame(1)
         Dim currentMethodName As String = MyStackFrame.GetMethod.Name
         Dim currentMethodClassFullName As String = MyStackFrame.GetMethod.ReflectedType.FullName
         currentFileName = MyStackFrame.GetFileName
