@@ -428,9 +428,9 @@ Public Class GridReport54927
         Dim memoBox As gregn6Lib.IGRMemoBox = controls.Add(gregn6Lib.GRControlType.gctMemoBox).AsMemoBox
         memoBox.Name = "ShowDanRightText2T"
         memoBox.Center = gregn6Lib.GRCenterStyle.gcsVertical
-        ' Example with page 21 and LeftBianJu2 of 1: 21 - 1.1 = 19.9, so the 0.66-wide box ends at
-        ' 20.56.
-        memoBox.Left = PageWidth2 - LeftBianJu2 * 1.1
+        ' Example with page 21 and LeftBianJu2 of 1: 21 - 1 - 1.1 = 18.9, so the 0.66-wide box ends
+        ' at 19.56 from the left margin.
+        memoBox.Left = PageWidth2 - LeftBianJu2 - 1.1
         memoBox.Top = TopHeight
         memoBox.Width = 0.661458
 
