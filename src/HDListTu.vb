@@ -116,7 +116,7 @@ Public Class HDListTu
             iHuaType = 1
         ElseIf HuaTypeVar = "出货单" Then
             ' Outgoing orders include rows whose HuaType is 0 or null.
-            TiaoVar2 = TiaoVar2 & " and (HuaType=0 or HuaType=null) "
+            TiaoVar2 = TiaoVar2 & " and (HuaType=0 or HuaType is null) "
             FoundStr = FoundStr & " 出货单"
             iHuaType = 0
         End If
@@ -174,10 +174,10 @@ Public Class HDListTu
 
             '按每天合计
             If Len(RiQiVar) > 0 Then
-                ' Key is the group value plus "_" and HuaType. The first time a value is seen its
+                ' Key is the group value plus "_" and the selected order type. The first time a value is seen its
                 ' stored total is overwritten; later rows add to it. The ◎…※ list keeps first-seen
                 ' order, so day and month bars follow the date sort.
-                DanWeiTmp = RiQiVar & "_" & weide
+                DanWeiTmp = RiQiVar & "_" & iHuaType
                 tiao0s = Num(VarName(DanWeiTmp, GetVarName))
                 If InStr(ZhongLeiTmp, "◎" & RiQiVar & "※") = 0 And Len(RiQiVar) > 0 Then
                     ZhongLeiTmp = ZhongLeiTmp & "◎" & RiQiVar & "※"
@@ -191,7 +191,7 @@ Public Class HDListTu
             '按年月合计
             YearV = Strings.Left(RiQiVar, 7)
             If Len(YearV) > 0 Then
-                DanWeiTmp = YearV & "_" & weide
+                DanWeiTmp = YearV & "_" & iHuaType
                 tiao0s = Num(VarName(DanWeiTmp, GetVarName))
                 If InStr(MonthV, "◎" & YearV & "※") = 0 And Len(YearV) > 0 Then
                     MonthV = MonthV & "◎" & YearV & "※"
@@ -204,7 +204,7 @@ Public Class HDListTu
 
             '按制单员 ,业务员
             If Len(zhiDanVar) > 0 Then
-                DanWeiTmp = zhiDanVar & "_" & weide
+                DanWeiTmp = zhiDanVar & "_" & iHuaType
                 tiao0s = Num(VarName(DanWeiTmp, GetVarName))
                 If InStr(zhiDanTmp, "◎" & zhiDanVar & "※") = 0 And Len(zhiDanVar) > 0 Then
                     zhiDanTmp = zhiDanTmp & "◎" & zhiDanVar & "※"
@@ -217,7 +217,7 @@ Public Class HDListTu
 
             '按单位合计
             If Len(souHuaDanWei) > 0 Then
-                DanWeiTmp = souHuaDanWei & "_" & weide
+                DanWeiTmp = souHuaDanWei & "_" & iHuaType
                 tiao0s = Num(VarName(DanWeiTmp, GetVarName))
                 If InStr(DanWeiAll, "◎" & souHuaDanWei & "※") = 0 And Len(souHuaDanWei) > 0 Then
                     DanWeiAll = DanWeiAll & "◎" & souHuaDanWei & "※"
@@ -279,9 +279,9 @@ Public Class HDListTu
             If DanGeTiaoNum >= ShowPageSize Then Exit For
 
             If Len(Na2) > 0 Then
-                ' weide holds the HuaType of the last row read, so this key matches the first loop
-                ' only for that type.
-                DanWeiTmp = Na2 & "_" & weide
+                ' The key uses the selected order type, so it matches the first loop for every row
+                ' read.
+                DanWeiTmp = Na2 & "_" & iHuaType
                 If Len(RecIDAll) > 0 Then
                     If DataTpye = "MsSql" Or DataTpye = "MySql" Then
                         TiaoVar1 = " select top " & ShowPageSize & " sum(HeJiJinE)" & _
@@ -380,8 +380,10 @@ Public Class HDListTu
     End Sub
 
     Private Sub DanJinEDanWeiT_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DanJinEDanWeiT.TextChanged
-        ' Non-numeric input is ignored; a numeric value redraws both the scale and the chart.
+        ' Non-numeric input and values below 1 or above a tenth of the Integer range are ignored;
+        ' a valid value redraws both the scale and the chart.
         If Not IsNumeric(DanJinEDanWeiT.Text) Then Exit Sub
+        If CDbl(DanJinEDanWeiT.Text) < 1 Or CDbl(DanJinEDanWeiT.Text) > Integer.MaxValue \ 10 Then Exit Sub
         DanJinEDanWei = DanJinEDanWeiT.Text
         StartTiaoTu()
         startSub()

@@ -148,4 +148,17 @@ Public Class ListsTests
         d.Close()
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub ChartAddsUpTheNotesOfEachDay()
+        SixNotes()
+        Dim c As New HDListTu
+        main.showMidfrm(c, "统计图表", "")
+        c.StartDateT.Text = Dates("today")
+        c.OverDateT.Text = Dates("today")
+        c.HDLHuaTypeT.Text = "所有货单" ' note 1 out (130) and note 5 in (1000)
+        c.so.PerformClick()
+        Assert.Equal({"1130"}, From l In c.GrTu.Controls.OfType(Of Label)() Where l.Text <> "" Select l.Text)
+        c.Close()
+    End Sub
 End Class
