@@ -57,8 +57,9 @@ Module HDTextFile
                 .Title = "另保存为 货单专用文件  ( 全能版√ )"
                 .Filter = "货单专用文件(HDT)|*.HDT|货单表格文件(xls)|*.xls|所有文件(*.*)|*.*"
                 .FilterIndex = 1
-                .ShowDialog() '打开文件选择对话框
-                fs1 = .FileName
+                If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then '打开文件选择对话框
+                    fs1 = .FileName
+                End If
             End With
 
             ' An empty file name writes nothing.
@@ -195,6 +196,7 @@ Module HDTextFile
                                 myFieldName = mm1(i)
                                 ' Each value is cut to 100 characters and stored as name plus row
                                 ' number, e.g. ShangPinName1=value.
+                                myFilePath3 = ""
                                 myFilePath3 = Left(recoi.Fields.Item(i).Value, 100)
                                 myFilePath4 = myFilePath4 & myFieldName & couTR & "=" & myFilePath3 & vbNewLine
                                 If i = 0 Then
@@ -221,7 +223,7 @@ Module HDTextFile
             EditIniFile.SaveTxtFile(temppath, myFilePath2)
             ' Row text goes through the temp file; the URL carries only page, source type, counts
             ' and file name.
-            myComeFrom = softIndexUrl & myHtml1 & "&FromTxt=" & can2v & "&CouTR=" & couTR & "&CouTD=" & couTD & "&souHuaDanWei=" & FilePath1
+            myComeFrom = softIndexUrl & myHtml1 & "&FromTxt=" & can2v & "&CouTR=" & couTR & "&CouTD=" & couTD & "&souHuaDanWei=" & UrlGb(FilePath1)
 
             showMidfrm(New showForm1, "打开 载入 文件 " & myFilePath1 & "  ( 全能版√ )", myComeFrom)
         End If
