@@ -25,7 +25,13 @@ Public Class HttpWebRequestExample
         Dim request As HttpWebRequest = CType(asyncResult.AsyncState, HttpWebRequest)
 
         ' 结束异步请求并获取响应
-        Dim response As HttpWebResponse = CType(request.EndGetResponse(asyncResult), HttpWebResponse)
+        Dim response As HttpWebResponse
+        Try
+            response = CType(request.EndGetResponse(asyncResult), HttpWebResponse)
+        Catch ex As WebException
+            Console.WriteLine("异步请求失败：" & ex.Message)
+            Return
+        End Try
 
         ' 获取响应流
         Using responseStream As StreamReader = New StreamReader(response.GetResponseStream())
