@@ -120,9 +120,9 @@ Partial Public Class MDI
     Private Sub MDI_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         If main.DataTpye = "json" Then
             If Me.WindowState = FormWindowState.Maximized Then
-                ' In json mode maximizing the shell also maximizes RepShow, which must already be
+                ' In json mode maximizing the shell also maximizes RepShow when it is
                 ' open.
-                My.Application.OpenForms("RepShow").WindowState = FormWindowState.Maximized
+                If My.Application.OpenForms("RepShow") IsNot Nothing Then My.Application.OpenForms("RepShow").WindowState = FormWindowState.Maximized
             End If
         End If
         GroupBox1.Left = Me.Width - GroupBox1.Width - 150
