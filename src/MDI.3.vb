@@ -11,7 +11,7 @@ Partial Public Class MDI
         On Error Resume Next
         ' OldupFile must be set before LocalSe, which reads colour and toolbar settings from it.
         OldupFile = AppPath & "\OldUpdataFile.dat"
-        Dim nowtime As String = Now.ToString("yyyy-mm-dd")
+        Dim nowtime As String = Now.ToString("yyyy-MM-dd")
         Dim LastTime As String = ReadIni(OldupFile, "main2", "UpDate1", "") ' 时间
         '升级
         Dim AddUrl As String = AppPath & "\升级更新.exe"
@@ -156,7 +156,7 @@ Partial Public Class MDI
         ' file is then opened.
         If ftf.FileExists(SFile) And ftf.FileExists(DFPath) = False Then
             ftf.copyfile(SFile, DFPath, False)
-            Shell("hh.exe " & AppPath & "\说明书.CHM", 6)
+            Shell("hh.exe """ & AppPath & "\说明书.CHM""", 6)
         End If
         If ftf.FileExists(y5) And ftf.FileExists(seINIFile) = False Then
             ftf.copyfile(y5, seINIFile, False)
