@@ -413,7 +413,7 @@ Partial Public Class MDI
                 sovb.Focus()
                 frm.so.PerformClick()
             Else
-                showMidfrm(New showForm1, "查找 单号/单位名/日期", "HuaDanList.asp?showact=sovb&key=" & sovb.Text)
+                showMidfrm(New showForm1, "查找 单号/单位名/日期", "HuaDanList.asp?showact=sovb&key=" & UrlGb(sovb.Text))
             End If
         End If
     End Sub
@@ -427,7 +427,7 @@ Partial Public Class MDI
 
     Private Sub 说明书ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 说明书ToolStripMenuItem.Click
         Dim PID As Integer
-        PID = Shell("hh.exe " & AppPath & "\说明书.CHM", AppWinStyle.MaximizedFocus)
+        PID = Shell("hh.exe """ & AppPath & "\说明书.CHM""", AppWinStyle.MaximizedFocus)
         If PID = 0 Then
             MsgBox("找不到使用说明帮助文件")
         End If
@@ -442,7 +442,7 @@ Partial Public Class MDI
             CloseAllFrm()
             IETempClear()
 
-            If Shell("cmd.exe /c regedit /s " & AppPath & "\Reg\解决打印问题.reg", AppWinStyle.MinimizedFocus) = 0 Then
+            If Shell("cmd.exe /c regedit /s """ & AppPath & "\Reg\解决打印问题.reg""", AppWinStyle.MinimizedFocus) = 0 Then
                 MsgBox("请按 F9 手动打开运行 本软件目录下【Reg】 》 解决打印问题.reg，然后再重启软件或重启电脑")
             End If
             ResSoftSub()
@@ -452,7 +452,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub 拓展修复_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 拓展修复.Click
-        Shell("explorer.exe " & AppPath & "\Reg", AppWinStyle.NormalFocus)
+        Shell("explorer.exe """ & AppPath & "\Reg""", AppWinStyle.NormalFocus)
         MsgBox("功能拓展修复说明：在打开的窗口里，双击打开运行 相关 的注册表文件，然后重启电脑或重启软件")
 
     End Sub
