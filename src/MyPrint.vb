@@ -27,6 +27,7 @@ Public Class MyPrint
         Dim s As Size = PrintObjVar.Size
         ' The bitmap takes the object's outer Size, but only the client area is copied into it
         ' below.
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, g)
         myGraphics = Graphics.FromImage(memoryImage)
         ' Each Graphics stays locked while its device context is held, so both contexts are
@@ -39,6 +40,8 @@ Public Class MyPrint
                dc1, 0, 0, 13369376)
         g.ReleaseHdc(dc1)
         myGraphics.ReleaseHdc(dc2)
+        g.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -89,6 +92,7 @@ Public Class MyPrint
         PrintSub(PrintObjVar, NoPrint, 1)
         CaptureScreen(PrintObjVar)
         PrintPreviewDialog1.Document = PrintDocument1
+        RemoveHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
         AddHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
         PrintPreviewDialog1.PrintPreviewControl.Zoom = 1
         PrintPreviewDialog1.WindowState = FormWindowState.Maximized
@@ -103,8 +107,12 @@ Public Class MyPrint
         ' this runs.
         Dim r As Rectangle = PrintObjVar.RectangleToScreen(PrintObjVar.ClientRectangle)
         myBitmap = New Bitmap(r.Width, r.Height)
-        Graphics.FromImage(myBitmap).CopyFromScreen(r.X, r.Y, 0, 0, r.Size)
+        Using gr As Graphics = Graphics.FromImage(myBitmap)
+            gr.CopyFromScreen(r.X, r.Y, 0, 0, r.Size)
+        End Using
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = myBitmap
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         PictureBox1.Width = PrintBoxVar.Width
         PictureBox1.Height = PrintBoxVar.Height
         Me.Width = PictureBox1.Width + 100
