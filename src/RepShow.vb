@@ -214,7 +214,7 @@ Public Class RepShow
         ElseIf HuaType = 1 Then
             ID = "select top 1 ID from HuaDanBiao where HuaType=1 order by id desc"
         ElseIf HuaType = 0 Then
-            ID = "select top 1 ID from HuaDanBiao where (HuaType=0 or HuaType=null) order by id desc"
+            ID = "select top 1 ID from HuaDanBiao where (HuaType=0 or HuaType is null) order by id desc"
         Else
             ID = "select top 1 ID from HuaDanBiao order by id desc"
         End If
@@ -301,9 +301,9 @@ DanKaiShi:    HuaNo = rs.v("HuaDanHao") '送货单号
         ' amount is shown as "<date> 付款 <amount> 元".
         If Len(laikuandate) > 0 And IsDate(laikuandate) And IsDate(SongHuoDate) Then '日期大于上次还款日期 来款数量0,上次还款空
             If DateDiff("d", laikuandate, SongHuoDate) < 0 Then
-                laikuandate = 0
+                laikuandate = ""
                 laikuanshu = 0
-                HaveNowTextV = 0
+                HaveNowTextV = ""
             ElseIf laikuanshu > 0 Then
                 HaveNowTextV = laikuandate & " 付款 " & laikuanshu & " 元　"
             End If
@@ -779,7 +779,9 @@ DanKaiShi:    HuaNo = rs.v("HuaDanHao") '送货单号
             EditIniFile.WriteIni(seINIFile, "print", "PaperOrientation", PaperOrientation)
             EditIniFile.WriteIni(seINIFile, "print", "PaperSource", PaperSource)
             EditIniFile.WriteIni(seINIFile, "print", "LeftMargin", LeftMargin)
+            EditIniFile.WriteIni(seINIFile, "print", "RightMargin", RightMargin)
             EditIniFile.WriteIni(seINIFile, "print", "TopMargin", TopMargin)
+            EditIniFile.WriteIni(seINIFile, "print", "BottomMargin", BottomMargin)
             EditIniFile.WriteIni(seINIFile, "print", "PrinterName", PrinterName)
         Else
             PaperSize = EditIniFile.ReadIni(seINIFile, "print", "PaperSize", "")
@@ -801,8 +803,10 @@ DanKaiShi:    HuaNo = rs.v("HuaDanHao") '送货单号
             Report.Printer.PaperOrientation = PaperOrientation
             Report.Printer.PaperSource = PaperSource
             Report.Printer.LeftMargin = LeftMargin
+            Report.Printer.RightMargin = RightMargin
             '报表全局边距
             Report.Printer.TopMargin = TopMargin
+            Report.Printer.BottomMargin = BottomMargin
             Report.Printer.PrinterName = PrinterName
         End If
     End Sub
