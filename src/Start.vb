@@ -27,7 +27,7 @@ Public Class Start
             DanZhan = "0"
         End If
         Web1.Height = Me.Height - Web1.Top - 50
-        Web1.Navigate("http://www.alteza.com/soft_js/JSTongJi.asp?BanBen=" & 9.86F & "&zhut=" & DanZhan & "&ColorSe=" & SoftColorSe & "&GongSiName=" & GongSiName)
+        Web1.Navigate("http://www.alteza.com/soft_js/JSTongJi.asp?BanBen=" & 9.86F & "&zhut=" & DanZhan & "&ColorSe=" & SoftColorSe & "&GongSiName=" & UrlGb(GongSiName))
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
