@@ -217,8 +217,8 @@ Partial Public Class bEdit
             Else
                 HuaDanHaoT.Text = AutoHuaDanHao(HuaType, 1)
             End If
-            souHuaDanWeiV.Text = EditIniFile.ReadIni(seINIFile, "setup", "souHuaDanWeiTitle" & ss, "")
-            souHuaDiZiV.Text = EditIniFile.ReadIni(seINIFile, "setup", "souHuaDiZiTitle" & ss, "")
+            souHuaDanWeiV.Text = EditIniFile.ReadIni(seINIFile, "setup", "souHuaDanWeiTitle" & ss, souHuaDanWeiTitle)
+            souHuaDiZiV.Text = EditIniFile.ReadIni(seINIFile, "setup", "souHuaDiZiTitle" & ss, souHuaDiZiTitle)
             souHuaRenV.Text = EditIniFile.ReadIni(seINIFile, "setup", "souHuaRenTitle" & ss, "")
             title.SetToolTip(souHuaRenV, souHuaRenV.Text)
             Dim strs2 As String = EditIniFile.ReadIni(seINIFile, "setup", "songHuaRen" & ss, "")
