@@ -108,14 +108,14 @@ Partial Public Class bEdit
                 SP0 = Replace(Conexe("select ShangPinName from ShangPin where trim(" & TiaoMaSetName & ")='" & SPKeyVar & "'"), "'", "''")
 
 
-                soStr = "select top 1 ShangPinName,DanJia" & XianMuSQl & " from DanNeiRong where " &
+                soStr = "select top 1 ShangPinName,DanJia" & If(josDanJia = "DanJia", "", ",DanJia as " & josDanJia) & XianMuSQl & " from DanNeiRong where " &
                         "( ShangPinName like '%" & SPKeyVar & "%'" &
                         " or ShangPinName='" & SP0 & "' ) " &
                         "and HuaDanID in (select ID from HuaDanBiao where HuaType=" & HuaType & " and souHuaDanWei='" & souHuaDanWei & "')" &
                         " order by DanNeiRongID desc"
 
             Else
-                soStr = "select top 100 ShangPinName,DanJia" & XianMuSQl & " from DanNeiRong where " &
+                soStr = "select top 100 ShangPinName,DanJia" & If(josDanJia = "DanJia", "", ",DanJia as " & josDanJia) & XianMuSQl & " from DanNeiRong where " &
                         "HuaDanID in (select ID from HuaDanBiao where HuaType=" & HuaType & " and souHuaDanWei='" & souHuaDanWei & "') " &
                         "order by ShangPinName,DanNeiRongID desc"
             End If

@@ -125,10 +125,15 @@ Public Class NotesTests
     <Fact>
     Public Sub PickingACustomerShowsTheBalanceWithItsDecimals()
         main.Conexe("insert into souHuaDanWei (souHuaDanWei,HuaType,YuQianKuan) values ('新客户甲',0,25.5)")
+        main.Conexe("insert into HuaDanBiao (id,HuaDanHao,souHuaDanWei,HuaType) values (1,'100001','新客户甲',0)")
+        main.Conexe("insert into DanNeiRong (HuaDanID,ShangPinName,ShuLiang,DanJia) values (1,'苹果',2,12)")
         Dim f = OpenNote("ActEdit=False&HuaType=0&EditID=0")
         f.souHuaDanWeiT.Text = "新客户甲"
+        f.souHuaDanWeiTypeT.Text = "2" ' a tier-2 customer, as picking it from the list sets
         Click(f.Table.Controls("SPB_1"))
         Assert.Equal("25.5", f.YuQianKuanOldT.Text)
+        ' The customer's earlier products are offered at the price they were sold at, whatever its tier.
+        Assert.StartsWith("苹果 ┈ 12 ┈", CStr(f.SoPList.Items(0)))
     End Sub
 
     <Fact>
