@@ -26,9 +26,12 @@ Partial Public Class bEdit
                 If HuaType = 1 And ActEdit = False Then
                     '如果是从 采购单 导入的 单子 需要手动生成 单价
                     i = GetToObj("ChengBenJia_" & TRcou)
-                    ' Imported rows take price = cost × XiaoShouBeiShu, e.g. 12.5 × 1.2 = 15.
-                    DanJia = i * XiaoShouBeiShu
-                    If Len(DanJia) = 0 Then EditToObj("DanJia_" & TRcou, DanJia)
+                    ' Imported rows with a cost and no price take price = cost × XiaoShouBeiShu, e.g.
+                    ' 12.5 × 1.2 = 15.
+                    If main.Num(DanJia) = 0 And i > 0 Then
+                        DanJia = i * XiaoShouBeiShu
+                        EditToObj("DanJia_" & TRcou, DanJia)
+                    End If
                 End If
 
                 'XianMuID 

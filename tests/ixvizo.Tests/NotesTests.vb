@@ -109,6 +109,7 @@ Public Class NotesTests
         i.updatePin.Checked = True
         Click(i.JiSuan)
         Assert.Equal("40", i.HeJiJinET.Text)
+        Assert.Equal("10", Cell(i, "DanJia_1")) ' a typed sale price stays
         Click(i.SaveAndAdd)
         Assert.Equal("8", main.Conexe("select ShangPinKuCun from ShangPin where ShangPinName='苹果'"))
         Assert.Equal("40", main.Conexe("select ChengBenJiaHeJi from HuaDanBiao where HuaDanHao='500001'"))
@@ -120,6 +121,12 @@ Public Class NotesTests
         Click(o.SaveAndAdd)
         Assert.Equal("5", main.Conexe("select ShangPinKuCun from ShangPin where ShangPinName='苹果'"))
         Assert.Equal("12", main.Conexe("select ChengBenJiaHeJi from HuaDanBiao where HuaDanHao='100002'"))
+
+        ' A row with a cost and no sale price gets cost times the multiplier (2 by default).
+        Dim n = OpenNote("ActEdit=False&HuaType=1&EditID=0")
+        SetCells(n, 1, "SPKey", "梨子", "ShuLiang", "1", "ChengBenJia", "3")
+        Click(n.JiSuan)
+        Assert.Equal("6", Cell(n, "DanJia_1"))
     End Sub
 
     <Fact>
