@@ -101,7 +101,7 @@ Partial Public Class bEdit
                     If DataTpye = "AccEss" Then
                         ' On Access, the amount is rewritten as the change against the earlier
                         ' paid amount in YiFuKuanT.Tag; 50 now and 30 before store 20.
-                        Conexe("UPDATE DanWeiKuan SET kuandate='" & now1 & "',souHuaDanWei='" & Replace(dwv, "'", "''") & "',yuqiankuan=" & LeftKuan & ",acttype=" & HuaType & ",laiKuantype='" & laiKuantype & " ',kuanshu=" & Num(ActShuLiang - YiFuKuanT.Tag) & ",beizhu='" & Replace(DHn, "'", "''") & "' where souHuaDanWei='" & Replace(dwv, "'", "''") & "' and beizhu='" & Replace(DHn, "'", "''") & "' and acttype=" & HuaType)
+                        Conexe("UPDATE DanWeiKuan SET kuandate='" & now1 & "',souHuaDanWei='" & Replace(dwv, "'", "''") & "',yuqiankuan=" & LeftKuan & ",acttype=" & HuaType & ",laiKuantype='" & laiKuantype & "',kuanshu=" & Num(ActShuLiang - YiFuKuanT.Tag) & ",beizhu='" & Replace(DHn, "'", "''") & "' where souHuaDanWei='" & Replace(dwv, "'", "''") & "' and beizhu='" & Replace(DHn, "'", "''") & "' and acttype=" & HuaType)
                     End If
 
                 End If
