@@ -194,7 +194,7 @@ Partial Public Class bEdit
         Dim zeroNump As String
 
         If DataTpye = "MsSql" Then
-            strSql = "select top 1 HuaType,HuaDanHao from HuaDanBiao where HuaType=" & HuaTypeVar & " order by HuaDanHao desc"
+            strSql = "select top 1 HuaType,HuaDanHao from HuaDanBiao where HuaType=" & HuaTypeVar & " and isnumeric(HuaDanHao)=1 order by HuaDanHao desc"
         Else
             ' The order is on the stored text, so the top row is the highest string, not always
             ' the highest number. Taken numbers after it are skipped by the loop below.
@@ -240,8 +240,8 @@ Partial Public Class bEdit
             If zeroNump = NowDateToStr Then '-- 相同 --
                 zeroNum = Len(autoHuaDanHaoVar) - 8
                 ' CInt drops any leading zeros in the part after the date.
-                Number = CInt(Strings.Right(autoHuaDanHaoVar, zeroNum))
-                autoHuaDanHaoVar = NowDateToStr & Number
+                Number = CInt(Strings.Right(autoHuaDanHaoVar, zeroNum)) + 1
+                autoHuaDanHaoVar = NowDateToStr & Number.ToString(New String("0"c, zeroNum))
             Else
                 If HuaType = 1 Then
                     ' A new day starts at suffix 501 for HuaType 1 and 001 otherwise.
@@ -398,7 +398,7 @@ Partial Public Class bEdit
 
             objName = sender.name.ToString()
 
-            If sender.GetType.Name.ToString = "TextBox" Then
+            If sender.GetType.Name.ToString = "TextBox" And InStr(objName, "_") > 0 Then
 
                 ' Names follow "Prefix_Row", split at the first underscore: "XianMu9_3" gives
                 ' "XianMu9_" and row 3. Only TextBoxes move; ComboBoxes ignore the arrows.

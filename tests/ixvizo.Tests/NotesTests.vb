@@ -157,5 +157,16 @@ Public Class NotesTests
         Next
         Assert.Equal("100001,100002,A1,100003", main.Conexe("select group_concat(HuaDanHao) from (select HuaDanHao from HuaDanBiao order by id)"))
         Assert.Equal("100001,100002,A1,100003", main.Conexe("select group_concat(beizhu) from (select beizhu from DanWeiKuan order by id)"))
+
+        ' Numbers by date: the day's next number follows the last one saved that day.
+        EditIniFile.WriteIni(main.seINIFile, "setup", "DateHuaDanHao", "1")
+        Dim today = Now.ToString("yyyyMMdd")
+        For Each want In {today & "001", today & "002"}
+            Dim d = OpenNote("ActEdit=False&HuaType=0&EditID=0")
+            Assert.Equal(want, d.HuaDanHaoT.Text)
+            d.souHuaDanWeiT.Text = "新客户甲"
+            SetCells(d, 1, "SPKey", "苹果", "ShuLiang", "1", "DanJia", "10")
+            Click(d.SaveAndAdd)
+        Next
     End Sub
 End Class
