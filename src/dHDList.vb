@@ -183,7 +183,7 @@ Public Class dHDList
                     ' XMS lists each product name once, as in "Bolt※Nut※". On the first sighting
                     ' the total starts at this line's quantity rather than adding to the session
                     ' value.
-                    If InStr(XMS, S1 & symb) = 0 Then
+                    If InStr(symb & XMS, symb & S1 & symb) = 0 Then
                         XMS = XMS & S1 & symb
                         SUM1 = SUM2
                     Else

@@ -131,6 +131,8 @@ Public Class ListsTests
     <Fact>
     Public Sub StatementListsTheLinesAndTotalsInAndOut()
         SixNotes()
+        ' 母 ends another product's name (螺母) and is totalled on its own.
+        main.Conexe("insert into DanNeiRong (HuaDanID,ShangPinName,ShuLiang,ZongE,BeiZhu) values (1,'母',4,0,'')")
         Dim frm As New cHDList
         main.showMidfrm(frm, "", "")
         frm.StartDateT.Text = Dates("today")
@@ -140,10 +142,10 @@ Public Class ListsTests
         Dim d = F.dHDList
         d.showDGVsub()
         Assert.Equal(frm.HDListBox.Text, d.DZBox.Text) ' the title of the list that opened it
-        Assert.Equal({"5 螺栓 50", "5 螺母 10", "1 螺栓 2", "1 螺母 3"},
+        Assert.Equal({"5 螺栓 50", "5 螺母 10", "1 螺栓 2", "1 螺母 3", "1 母 4"},
                      From r As DataGridViewRow In d.DZDGV.Rows Select r.Cells("HuaDanIDV").Value & " " & r.Cells("ShangPinNameV").Value & " " & r.Cells("ShuLiangV").Value)
-        Assert.Equal({"500005", "500005", "100001", "100001"}, From r As DataGridViewRow In d.DZDGV.Rows Select CStr(r.Cells("HuaDanHaoV").Value))
-        Assert.Equal({"螺栓 2 50", "螺母 3 10"},
+        Assert.Equal({"500005", "500005", "100001", "100001", "100001"}, From r As DataGridViewRow In d.DZDGV.Rows Select CStr(r.Cells("HuaDanHaoV").Value))
+        Assert.Equal({"螺栓 2 50", "螺母 3 10", "母 4 "},
                      From r As DataGridViewRow In d.KLDGV.Rows Select r.Cells(0).Value & " " & r.Cells(1).Value & " " & r.Cells(2).Value)
         d.Close()
         frm.Close()
