@@ -153,9 +153,9 @@ Public Class fDanWei
             id = DGV.Rows(nI).Tag
             DGV.Rows(nI).Cells("selectid").Value = True
             If ActSubV = 3 And ColIndex = 2 Then
-                ' Editing the name in cell 2 refills cell 9 with its pinyin initials, so searching
-                ' by initials keeps matching.
-                DGV.Rows(nI).Cells(9).Value = ZhuanPinYin.HanZiShouPinYin(DGV.Rows(nI).Cells(2).Value)
+                ' Editing the name in cell 2 refills the pinyin cell (8 in locked mode, else 9) with
+                ' its pinyin initials, so searching by initials keeps matching.
+                DGV.Rows(nI).Cells(If(sessShdsk = "lock", 8, 9)).Value = ZhuanPinYin.HanZiShouPinYin(DGV.Rows(nI).Cells(2).Value)
             ElseIf ActSubV = 2 And ColIndex = 2 Then
                 If ActType <> "add" Then
                     val = DGV.Rows(nI).Cells(2).Value
