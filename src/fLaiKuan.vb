@@ -90,7 +90,7 @@ Public Class fLaiKuan
             YuQianKuanV.Text = "欠款统计：个体版√"
         End If
         If DataTpye = "MySql" Then
-            Sql = "Delete from danweikuan where souHuaDanWei='" & souHuaDanWeiSql & "' and actType=" & DWHuaType & " order by id desc LIMIT 50"
+            Sql = "Delete from danweikuan where souHuaDanWei='" & souHuaDanWeiSql & "' and actType=" & DWHuaType & " and id not in (select id from (select id from danweikuan where souHuaDanWei='" & souHuaDanWeiSql & "' and actType=" & DWHuaType & " order by id desc LIMIT 50) keepids)"
         Else
             ' Keeps only the 50 rows with the highest id for this counterparty and type, and
             ' deletes the rest.
