@@ -143,6 +143,7 @@ seStart(1)
             ShowMsg2 = " 保存设置成功 并生成 到 模板 " & SaveToFile
         Else
             ShowMsg = " 保存成功 "
+            ShowMsg2 = " 保存设置成功 "
         End If
         Me.Text = ShowMsg2
         Save.Text = ShowMsg
