@@ -52,13 +52,20 @@ Module httpSub
             mHTTP2 = mHTTP
             mHTTP2.Timeout = 8000
             mHTTP2.KeepAlive = False
-            sr = New System.IO.StreamReader(mHTTP2.GetResponse.GetResponseStream(), System.Text.Encoding.GetEncoding("gb2312"))
-            Dim JsonStr = sr.ReadToEnd
+            Using resp As System.Net.WebResponse = mHTTP2.GetResponse
+                sr = New System.IO.StreamReader(resp.GetResponseStream(), System.Text.Encoding.GetEncoding("gb2312"))
+                Try
+                    Dim JsonStr = sr.ReadToEnd
 
-            GetWebUrl = (JsonStr)
-            sr.Close()
+                    GetWebUrl = (JsonStr)
+                Finally
+                    sr.Close()
+                End Try
+            End Using
 
         Catch ex As System.Net.WebException
+            GetWebUrl = ""
+        Catch ex As System.Exception
             GetWebUrl = ""
         End Try
 
