@@ -169,6 +169,7 @@ Module main
         Catch ex As Exception
             Dim X As Exception
             X = ex
+            LogEx("ConnOpen", ex)
         End Try
         ErrLogSub(GetSub.Name, GetSub.Line)
     End Sub
@@ -186,6 +187,9 @@ Module main
             Conn = Nothing
             ConnSql.Close()
             ConnSql = Nothing
+        ElseIf DataTpye = "MySql" And Not IsNothing(Conn) Then
+            If Conn.State <> 0 Then Conn.Close()
+            Conn = Nothing
         End If
         ErrLogSub(GetSub.Name, GetSub.Line)
     End Sub
@@ -435,6 +439,13 @@ Module main
 
     Public Sub bug(ByVal bugmsgVar As String)
         ErrLogSub(GetSub.Name, GetSub.Line)
+    End Sub
+
+    Private Sub LogEx(ByVal SubName As String, ByVal ex As Exception)
+        Try
+            File.AppendAllText(AppPath & "\ErrLog.log", vbCrLf & Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & SubName & " " & ex.Message & vbCrLf & ex.StackTrace & vbCrLf, System.Text.Encoding.Default)
+        Catch
+        End Try
     End Sub
 
     Function showMidfrm(ByVal sender As Windows.Forms.Form, ByVal frmTitleVar As String, Optional ByVal toPageUrl As String = "") As Form
@@ -1040,7 +1051,7 @@ web:
     Sub PageS(ByVal PageTv As ComboBox, Optional ByRef allidV As Integer = 10, Optional ByRef pagesizeV As Integer = 10)
         Dim pagev As Integer, pageN As Integer
         If DataTpye = "wjson" Then
-        ElseIf DataTpye = "MsSql" Or (DataTpye = "AccEss" And pagesizeV <> 0) Then
+        ElseIf (DataTpye = "MsSql" Or DataTpye = "AccEss") And pagesizeV <> 0 Then
             If allidV > pagesizeV Then
                 If allidV Mod pagesizeV = 0 Then
                     pageN = Int(allidV / pagesizeV)
@@ -1132,6 +1143,7 @@ web:
             p.StartInfo.RedirectStandardError = True
             p.StartInfo.CreateNoWindow = True
             p.Start()
+            p.BeginErrorReadLine()
             System.Windows.Forms.Application.DoEvents() '调试用
             p.StandardInput.WriteLine(Data)
             p.StandardInput.WriteLine("Exit")
