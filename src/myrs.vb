@@ -96,6 +96,7 @@ Public Class myrs
             rsState = 1
 
         Catch ex As Exception
+            main.showLoadImg(0)
             If showErr = True And DataBn = True Then
                 MsgBox(ex.Message & sqlv)
             End If
@@ -125,6 +126,7 @@ Public Class myrs
             main.showLoadImg(0)
 
         Catch ex As Exception
+            main.showLoadImg(0)
             If showErr = True And DataBn = True Then
                 MsgBox(ex.Message & sqlv)
             End If
@@ -210,7 +212,7 @@ Public Class myrs
     End Function
 
     Public Sub movenext(Optional ByRef strv As String = "")
-        If DataTpye = "wjson" Or DataTpye = "MsSql" Or DataTpye = "AccEss" Then
+        If DataTpye = "wjson" Or DataTpye = "json" Or DataTpye = "MsSql" Or DataTpye = "AccEss" Then
             rsCou += 1
 
         ElseIf rsState = 1 Then
@@ -523,6 +525,12 @@ Public Class myrs
                 MsgBox(ex.Message & upSQL)
             End If
 
+        Finally
+            upSQL = ""
+            NameSql = ""
+            vvSql = ""
+            upParams.Clear()
+            upAct = 0
         End Try
 
     End Sub
