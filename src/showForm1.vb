@@ -202,7 +202,7 @@ Public Class showForm1
         If Len(webTitle) > 1 Then Me.Text = webTitle
         log = request("log", WebURL)
         un = request("un", WebURL)
-        If Len(log) > 1 And Len(log) > 1 Then
+        If Len(log) > 1 And Len(un) > 1 Then
             MDI.DownTitleV.Items.Add(" |　登录成功　**" & myRight(un, Int(Len(un) / 2)) & "　IP **" & myRight(GetHostName(WebURL), 6) & "　" & Now().ToString("HH:mm"))
         End If
         If request("tovb", WebURL) = "yes" Then
@@ -292,7 +292,7 @@ Public Class showForm1
                     '删除所有缓存
                     ClearIETemp.IETempClear()
                     Dim r As Integer
-                    r = Shell("cmd.exe /c regedit /s " & AppPath & "\Reg\解决打印问题.reg", 2)
+                    r = Shell("cmd.exe /c regedit /s """ & AppPath & "\Reg\解决打印问题.reg""", 2)
                     If r = 0 Then
                         MsgBox("请按 F9 手动打开运行 本软件目录下【Reg】 》 解决打印问题.reg，然后再重启软件或重启电脑")
                     End If
@@ -411,9 +411,9 @@ Public Class showForm1
         Do While webtimp.ReadyState <> WebBrowserReadyState.Complete
             Application.DoEvents()
         Loop
-        webtimp.Size = tmpSize
+        webtimp.Size = New Size(picWidth, tmpSize.Height)
         webtimp.DrawToBitmap(bmp, rect)
-        bmp.Save(StrFileName)
+        bmp.Save(StrFileName, System.Drawing.Imaging.ImageFormat.Bmp)
         bmp.Dispose()
         webtimp.Dispose()
     End Sub
