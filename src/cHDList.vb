@@ -244,7 +244,7 @@ Public Class cHDList
                 daySQL = daySQL + " and HuaType=1 "
                 showtitle = showtitle + " 入库单"
             ElseIf HDLHuaType = 0 Then
-                daySQL = daySQL + " and (HuaType=0 or HuaType=null) "
+                daySQL = daySQL + " and (HuaType=0 or HuaType is null) "
                 showtitle = showtitle + " 出库单"
             End If
         End If
