@@ -1,5 +1,5 @@
 -- Empty database su.dat for ixvizo (data version 23), as SQLite: built into 数据备份/su.dll at build
--- time (sqlite3 "…/su.dll" < su.sql); MDI.3 LocalSoftDataStart copies su.dll to su.dat when su.dat is missing.
+-- time (sqlite3 "…/su.dll" < su.sql); MDI.Startup LocalSoftDataStart copies su.dll to su.dat when su.dat is missing.
 -- Tables and columns are those CheckData.vb creates (AddTRiDuan) plus every column the code reads or writes.
 -- Types as Mono.Data.Sqlite reads them: INTEGER -> Int64, DOUBLE -> Double, TEXT -> String
 -- (REAL would read as Single, SINGLE/DATE/DATETIME break DataAdapter.Fill).
@@ -11,7 +11,7 @@
 PRAGMA user_version = 23;
 
 CREATE TABLE dataAbout (
-  dataBanBen   DOUBLE,            -- Single; MDI.2 runs CheckData while < 23
+  dataBanBen   DOUBLE,            -- Single; MDI.Load runs CheckData while < 23
   showloginYES INTEGER            -- 1 = Login form at start (gSetup writes '0'/'1')
 );
 INSERT INTO dataAbout (dataBanBen, showloginYES) VALUES (23, 0);
@@ -19,7 +19,7 @@ INSERT INTO dataAbout (dataBanBen, showloginYES) VALUES (23, 0);
 CREATE TABLE Admin (
   UserID    INTEGER PRIMARY KEY,
   UserName  TEXT COLLATE NOCASE,
-  Pwd       TEXT,                 -- lower-case 32-hex MD5 (gSetup.3 writes MD5(new password))
+  Pwd       TEXT,                 -- lower-case 32-hex MD5 (gSetup.Save writes MD5(new password))
   WenTi     TEXT,
   DaAn      TEXT,
   shoujihao TEXT,

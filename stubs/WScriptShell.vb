@@ -1,4 +1,4 @@
-' Stands in for the COM class WScript.Shell (Windows Script Host), reached through CreateObject, for SpecialFolders("Desktop") and CreateShortcut in src/MDI.4.vb; the shortcut is saved as a freedesktop desktop entry.
+' Stands in for the COM class WScript.Shell (Windows Script Host), reached through CreateObject, for SpecialFolders("Desktop") and CreateShortcut in src/MDI.Menus.vb; the shortcut is saved as a freedesktop desktop entry.
 Imports System.IO
 Imports System.Runtime.InteropServices
 

@@ -8,7 +8,7 @@ Public Class NotesTests
 
     Public Sub New()
         TestApp.NewAppFolder()
-        ' What the start (MDI.3 LocalSe, XianMuSub, ZuSN.SoftStart) sets before the first note opens.
+        ' What the start (MDI.Startup LocalSe, XianMuSub, ZuSN.SoftStart) sets before the first note opens.
         main.pxShu3 = 4
         main.XiaoShuWS = 2
         main.DanTableStyle = ""

@@ -16,7 +16,7 @@ Public Class ReportTests
         main.AutoPrint = False
     End Sub
 
-    ''' <summary>Header then rows, with myrs as bEdit.5 saveData and bEdit.6 saveDanNeiRong do.</summary>
+    ''' <summary>Header then rows, with myrs as bEdit.SaveAndRows saveData and bEdit.Calculate saveDanNeiRong do.</summary>
     Private Function SaveNote(ByVal huaType As Integer, ByVal hao As String, ByVal customer As String) As Integer
         Dim id As Integer = main.MaxIdAdd("HuaDanBiao", "id")
         Dim h As New myrs
