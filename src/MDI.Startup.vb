@@ -18,7 +18,7 @@ Partial Public Class MDI
         ' The updater runs only when it exists and the stored UpDate1 text differs from nowtime.
         ' Shell returns at once without waiting for it.
         If Len(Dir(AddUrl)) > 0 And Trim(LastTime) <> Trim(nowtime) Then
-            Shell(AddUrl, 2)
+            Shell(AddUrl, AppWinStyle.MinimizedFocus)
         End If
 
         upFile = AppPath & "\UpdataFile.dat"
@@ -156,7 +156,7 @@ Partial Public Class MDI
         ' file is then opened.
         If ftf.FileExists(SFile) And ftf.FileExists(DFPath) = False Then
             ftf.copyfile(SFile, DFPath, False)
-            Shell("hh.exe """ & AppPath & "\说明书.CHM""", 6)
+            Shell("hh.exe """ & AppPath & "\说明书.CHM""", AppWinStyle.MinimizedNoFocus)
         End If
         If ftf.FileExists(y5) And ftf.FileExists(seINIFile) = False Then
             ftf.copyfile(y5, seINIFile, False)

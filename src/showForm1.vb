@@ -292,7 +292,7 @@ Public Class showForm1
                     '删除所有缓存
                     ClearIETemp.IETempClear()
                     Dim r As Integer
-                    r = Shell("cmd.exe /c regedit /s """ & AppPath & "\Reg\解决打印问题.reg""", 2)
+                    r = Shell("cmd.exe /c regedit /s """ & AppPath & "\Reg\解决打印问题.reg""", AppWinStyle.MinimizedFocus)
                     If r = 0 Then
                         MsgBox("请按 F9 手动打开运行 本软件目录下【Reg】 》 解决打印问题.reg，然后再重启软件或重启电脑")
                     End If
@@ -321,7 +321,7 @@ Public Class showForm1
             json_txt = HDTextFile.towebGet(WebBrowser1.Document)
             Call SaveTxtFile(jsonfile, json_txt)
             If fso.FileExists(jsonfile) And fso.FileExists(Exefile) Then
-                Shell(Exefile, 1)
+                Shell(Exefile, AppWinStyle.NormalFocus)
             End If
         End If
         fso = Nothing
