@@ -167,8 +167,6 @@ Module main
                 End If
             End If
         Catch ex As Exception
-            Dim X As Exception
-            X = ex
             LogEx("ConnOpen", ex)
         End Try
         ErrLogSub(GetSub.Name, GetSub.Line)
