@@ -136,7 +136,7 @@ seStart(1)
             PrintLeftBianJuT = PrintLeftJU / 10
 
             Dim Report1 As New gregn6Lib.GridppReport()
-            GridReport.GridReport54927.createReport(Report1, seHtHeight, NeiRongTRHeight0, PrintLeftBianJuT)
+            GridReport.NoteTemplate.createReport(Report1, seHtHeight, NeiRongTRHeight0, PrintLeftBianJuT)
             Report1.SaveToFile(seMFilePath)
             WriteIni(seINIFile, "setup3", "RepPageOK", 3)
             ShowMsg = " 保存成功 并生成模板"

@@ -93,7 +93,7 @@ Public Class ReportTests
         ZuSN.SoftStart()
         main.XianMuSub()
         Dim made As New gregn6Lib.GridppReport()
-        GridReport.GridReport54927.createReport(made, 0.6, 0.5, 0.5)
+        GridReport.NoteTemplate.createReport(made, 0.6, 0.5, 0.5)
         made.SaveToFile(Path.Combine(AppDir, "数据备份", "格式1.grf"))
         EditIniFile.WriteIni(main.seINIFile, "setup2", "seMFile", "格式1.grf")
         main.PostTo("RepShow", "ActEdit=False&HuaType=0&EditID=" & SaveNote(0, "100001", "远东五金"))
@@ -114,7 +114,7 @@ Public Class ReportTests
         EditIniFile.WriteIni(main.seINIFile, "setup", "GongSiName", "华信商贸")
         main.XianMuSub() ' as gSetup's Save_Click does before createReport
         Dim made As New gregn6Lib.GridppReport()
-        GridReport.GridReport54927.createReport(made, 0.6, 0.5, 0.5)
+        GridReport.NoteTemplate.createReport(made, 0.6, 0.5, 0.5)
         made.SaveToFile(first)
 
         Dim loaded As New gregn6Lib.GridppReport()

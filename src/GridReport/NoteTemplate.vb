@@ -3,7 +3,7 @@ Namespace GridReport
 ''' Builds a delivery-note layout into a Grid++Report object from INI settings. createReport sets
 ''' the font, bold and row-height values that the other methods read.
 ''' </summary>
-Public Class GridReport54927
+Public Class NoteTemplate
 
     ''' <summary>
     ''' Adds the page header, main settings, detail grid, report footer and vertical note to report,
