@@ -54,17 +54,12 @@ Module httpSub
             mHTTP2.KeepAlive = False
             Using resp As System.Net.WebResponse = mHTTP2.GetResponse
                 sr = New System.IO.StreamReader(resp.GetResponseStream(), System.Text.Encoding.GetEncoding("gb2312"))
-                Try
-                    Dim JsonStr = sr.ReadToEnd
+                Dim JsonStr = sr.ReadToEnd
 
-                    GetWebUrl = (JsonStr)
-                Finally
-                    sr.Close()
-                End Try
+                GetWebUrl = (JsonStr)
+                sr.Close()
             End Using
 
-        Catch ex As System.Net.WebException
-            GetWebUrl = ""
         Catch ex As System.Exception
             GetWebUrl = ""
         End Try
