@@ -167,7 +167,7 @@ Module main
                 End If
             End If
         Catch ex As Exception
-            LogEx("ConnOpen", ex)
+            GetSub.WriteLog(GetSub.Name & " " & ex.Message & vbCrLf & ex.StackTrace)
         End Try
         ErrLogSub(GetSub.Name, GetSub.Line)
     End Sub
@@ -437,13 +437,6 @@ Module main
 
     Public Sub bug(ByVal bugmsgVar As String)
         ErrLogSub(GetSub.Name, GetSub.Line)
-    End Sub
-
-    Private Sub LogEx(ByVal SubName As String, ByVal ex As Exception)
-        Try
-            File.AppendAllText(AppPath & "\ErrLog.log", vbCrLf & Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & SubName & " " & ex.Message & vbCrLf & ex.StackTrace & vbCrLf, System.Text.Encoding.Default)
-        Catch
-        End Try
     End Sub
 
     Function showMidfrm(ByVal sender As Windows.Forms.Form, ByVal frmTitleVar As String, Optional ByVal toPageUrl As String = "") As Form
