@@ -93,7 +93,7 @@ Module json
             Return ""
         End If
 
-        Dim sqlurl As String = System.Web.HttpUtility.UrlEncode(sqlv, System.Text.Encoding.GetEncoding("gb2312"))
+        Dim sqlurl As String = UrlGb(sqlv)
 
         Dim htpstr1 As String = softIndexUrl & "dshow2.asp?by=" & byidv & "&psize=" & psizev & "&page=" & pagev
         htpstr1 = addKeyUrl(htpstr1) '再加必要的密码
