@@ -148,7 +148,6 @@ Public Class HDListTu
         Dim DanWeiTmp As String
         Dim DanWeiAll As String
         Dim RiQiVar As String
-        Dim weide As Integer
         Dim tiao0s As Single
         Dim zhiDanVar As String
         Dim zhiDanTmp As String
@@ -168,9 +167,6 @@ Public Class HDListTu
             souHuaDanWei = InfoRS.v("souHuaDanWei")
             RiQiVar = InfoRS.v("songHuaDate")
             zhiDanVar = InfoRS.v("zhiDan")
-
-            '中类:中文类别编号的数字转换
-            weide = Num(InfoRS.v("HuaType"))
 
             '按每天合计
             If Len(RiQiVar) > 0 Then
