@@ -483,8 +483,9 @@ Public Class cHDList
         ' IDs. "5,9," gives three elements, UBound 2, two notes.
         Dim allV As Integer = UBound(Num1)
         ' With nothing checked the list is "", Val gives 0, nothing prints, and the next check
-        ' stops the timer on the first tick.
-        HuaDanListEID = CInt(Val(Num1(PrintCou)))
+        ' stops the timer on the first tick. Rows unchecked while printing can leave PrintCou past
+        ' the list's end; nothing more prints then.
+        HuaDanListEID = If(PrintCou <= allV, CInt(Val(Num1(PrintCou))), 0)
         If HuaDanListEID > 0 Then
             main.PostTo("RepShow", "EditID=" & HuaDanListEID)
             main.AutoPrint = True

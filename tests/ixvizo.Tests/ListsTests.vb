@@ -163,4 +163,21 @@ Public Class ListsTests
         Assert.Equal({"1130"}, From l In c.GrTu.Controls.OfType(Of Label)() Where l.Text <> "" Select l.Text)
         c.Close()
     End Sub
+
+    <Fact>
+    Public Sub BatchPrintingEndsWhenItsRowsAreUncheckedMidway()
+        SixNotes()
+        Dim frm As New cHDList
+        main.showMidfrm(frm, "", "")
+        frm.so.PerformClick()
+        Shown(frm)
+        ' One checked note has printed (PrintCou 1) and every row is now unchecked: the next tick ends the run.
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(cHDList).GetField("PrintCou", flags).SetValue(frm, 1)
+        frm.Timer1.Enabled = True
+        GetType(cHDList).GetMethod("Timer1_Tick", flags).Invoke(frm, {frm.Timer1, EventArgs.Empty})
+        Assert.False(frm.Timer1.Enabled)
+        Assert.Equal("连续打印 完毕", frm.MorePrintB.Text)
+        frm.Close()
+    End Sub
 End Class
