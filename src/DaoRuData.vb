@@ -239,14 +239,16 @@ Public Class DaoRuData
     End Sub
 
     Private Sub OpenFileB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFileB.Click
+        Dim oldPath As String = FilePathT.Text
         OpenFileDialog1.Filter = "xls files (*.xls)|*.xls|All files (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             FilePathT.Text = OpenFileDialog1.FileName
         End If
-        ' This runs even if the dialog is cancelled, which reloads the current path.
-        Call startSub(FilePathT.Text)
+        ' A newly picked path has been loaded by FilePathT_TextChanged already; otherwise, even if
+        ' the dialog is cancelled, the current path is reloaded.
+        If FilePathT.Text = oldPath Then Call startSub(FilePathT.Text)
     End Sub
     Private Sub DaoRuB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DaoRuB.Click
         If wwwYES Then
