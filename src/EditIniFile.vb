@@ -149,9 +149,9 @@ Module EditIniFile
 		Return myTempTextStr1
 	End Function
 
-	Public Sub SaveTxtFile(ByVal myFilePath1 As String, ByVal MoreText As String)
-		' Errors in opening or writing are passed over, so the caller gets no sign the save did
-		' not happen.
+	Public Function SaveTxtFile(ByVal myFilePath1 As String, ByVal MoreText As String) As Boolean
+		' Errors in opening or writing are passed over; the result, False, tells the caller the
+		' save did not happen.
 		On Error Resume Next
 		' Empty text leaves any existing file as it was rather than emptying it.
 		If Len(MoreText) > 0 Then
@@ -166,7 +166,8 @@ Module EditIniFile
 				myFileTxtVar = Nothing
 			End With
 		End If
-	End Sub
+		SaveTxtFile = (Err.Number = 0)
+	End Function
 
 	'从路径中取出文件名称（不带扩展名）
 	Public Function GetFileName(ByVal PathStringV As String) As String

@@ -64,8 +64,11 @@ Module HDTextFile
 
             ' An empty file name writes nothing.
             If fs1 <> "" Then
-                EditIniFile.SaveTxtFile(fs1, str)
-                frmObjv.text = "另保存文件成功 " & EditIniFile.GetFileName2(fs1)
+                If EditIniFile.SaveTxtFile(fs1, str) Then
+                    frmObjv.text = "另保存文件成功 " & EditIniFile.GetFileName2(fs1)
+                Else
+                    MsgBox(" 保存失败 " & fs1)
+                End If
             End If
         Else
 

@@ -278,8 +278,7 @@ Public Class showForm1
                 Dim A_文件 As String
                 A_文件 = AppPath & "\Shdwwwpcip.dat"
                 If InStr(HTML, "[main]") > 0 And InStr(HTML, "pcname") > 0 Then
-                    Call SaveTxtFile(A_文件, HTML)
-                    MsgBox("云服务IP已更新,请关闭软件后重新打开,重新连接...")
+                    If SaveTxtFile(A_文件, HTML) Then MsgBox("云服务IP已更新,请关闭软件后重新打开,重新连接...")
                 End If
             ElseIf request("IETempClear", WebURL) = "yes" Then
                 ''适用于 打印时 不能选择打印机的情况
